@@ -92,7 +92,7 @@ Public Class D_仕入
 
                     ' The header is fixed, so it must follow the column order that SELECT *
                     ' returns from 仕入.
-                    sw.WriteLine("id,品目ID,仕入日,仕入値,数量,残数,仕入先")
+                    sw.WriteLine("id,品目ID,仕入日,仕入値,数量,残数,仕入先,破棄")
 
                     '本体を出力
                     For r As Integer = 0 To columnCount - 1

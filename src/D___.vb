@@ -82,9 +82,9 @@ Public Class D_請求
                         rows -= 1
                     End If
                     ' ヘッダーをファイルに書き込む
-                    w.WriteLine("id,受注ID,取引先ID,請求書番号,請求日,支払い期限,宛名,敬称,請求金額,ステータス,状況,請求書出力日,納品書出力日,納品日,領収日")
+                    w.WriteLine("id,受注ID,取引先ID,請求書番号,請求日,支払い期限,宛名,敬称,請求金額,ステータス,状況,請求書出力日,納品書出力日,納品日,領収日,領収書出力日")
                     ' The header is fixed, but each row writes every grid column in SELECT *
-                    ' order, so the 請求 table must keep exactly these 15 columns in this order.
+                    ' order, so the 請求 table must keep exactly these 16 columns in this order.
                     For i As Integer = 0 To rows - 1
                         ' 1行データを取得
                         Dim lst As New List(Of String)
