@@ -207,8 +207,8 @@ Public Class F_受注
         Label11.DataBindings.Clear()
         Label12.DataBindings.Clear()
 
-        ' Label3 follows the current row's ID, and its TextChanged loads the detail rows.
-        Label3.DataBindings.Add(New Binding("Text", BindingSource1, "ID"))
+        ' Label3 follows the current row's 受注ID, and its TextChanged loads the detail rows.
+        Label3.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
         Label9.DataBindings.Add(New Binding("Text", BindingSource1, "取引先"))
         Label10.DataBindings.Add(New Binding("Text", BindingSource1, "取引先ID"))
         Label11.DataBindings.Add(New Binding("Text", BindingSource1, "ステータス"))
@@ -253,8 +253,7 @@ Public Class F_受注
             Next
         End If
 
-        ' Detail rows are matched against the ID value held in Label3, not the 受注ID held in
-        ' Label12.
+        ' Detail rows are matched against the 受注ID held in Label3.
         dadp = New SQLiteDataAdapter("SELECT * FROM 受注明細 WHERE 受注ID = @id", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@id", Label3.Text)
         dadp.Fill(受注明細set, "t_受注明細")
@@ -332,7 +331,7 @@ Public Class F_受注
                 cmd = New SQLiteCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@jid", Label3.Text)
                 cmd.Parameters.AddWithValue("@tid", Label10.Text)
-                ' The invoice number is year, ID and 取引先ID joined with no separator; year 25, ID
+                ' The invoice number is year, 受注ID and 取引先ID joined with no separator; year 25, 受注ID
                 ' 12 and 取引先ID 340 give "2512340".
                 cmd.Parameters.AddWithValue("@no", tuki & Label3.Text & Label10.Text)
                 ' CStr turns the Date back into text using the current culture's short date

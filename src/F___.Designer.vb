@@ -30,6 +30,7 @@ Partial Class F_領収
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.領収書作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.納品書作成ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.納品フォームへ追加ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripTextBox1 = New System.Windows.Forms.ToolStripTextBox()
@@ -101,15 +102,21 @@ Partial Class F_領収
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.領収書作成ToolStripMenuItem, Me.ToolStripSeparator1, Me.納品フォームへ追加ToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.領収書作成ToolStripMenuItem, Me.納品書作成ToolStripMenuItem, Me.ToolStripSeparator1, Me.納品フォームへ追加ToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(166, 54)
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(166, 76)
         '
         '領収書作成ToolStripMenuItem
         '
         Me.領収書作成ToolStripMenuItem.Name = "領収書作成ToolStripMenuItem"
         Me.領収書作成ToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
         Me.領収書作成ToolStripMenuItem.Text = "領収書作成"
+        '
+        '納品書作成ToolStripMenuItem
+        '
+        Me.納品書作成ToolStripMenuItem.Name = "納品書作成ToolStripMenuItem"
+        Me.納品書作成ToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
+        Me.納品書作成ToolStripMenuItem.Text = "納品書作成"
         '
         'ToolStripSeparator1
         '
@@ -493,6 +500,7 @@ Partial Class F_領収
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents BindingSource3 As System.Windows.Forms.BindingSource
     Friend WithEvents 領収書作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 納品書作成ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents 納品フォームへ追加ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -441,7 +441,7 @@ Public Class F_領収
     ''' <summary>
     ''' 納品書作成フォームへ
     ''' </summary>
-    Private Sub 納品書作成ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 納品書作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 納品書作成ToolStripMenuItem.Click
         If Label3.Text = "受注ID" OrElse DataGridView1.RowCount = 0 Then
             MessageBox.Show("請求情報が選択されていません。", "納品書作成", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub

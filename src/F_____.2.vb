@@ -801,9 +801,9 @@ Public Class F_受注登録
         If CheckBox2.Checked Then
             If TextBox10.Text = "0" Or TextBox10.Text = "" Then
             Else
-                ' Here keisan is still the raw setting, so the divisor is 1 plus that number. With
-                ' a setting of 10, 110 becomes 110 − 110/11 = 100.
-                keisan = CDbl(TextBox10.Text) / (1 + keisan)
+                ' Here keisan is still the raw setting, and the tax part is x·rate/(100+rate). With
+                ' a setting of 10, 110 becomes 110 − 10 = 100; with 8, 108 becomes 100.
+                keisan = CDbl(TextBox10.Text) * keisan / (100 + keisan)
                 TextBox10.Text = CDbl(TextBox10.Text) - keisan
             End If
         Else

@@ -835,9 +835,9 @@ Public Class F_仮受注登録
             If TextBox10.Text = "0" Or TextBox10.Text = "" Then
                 Return
             End If
-            ' Checked means the brokerage already includes tax. With tax 10, 1100 becomes 1100 -
-            ' 1100/11 = 1000.
-            tax = TextBox10.Text / (1 + tax)
+            ' Checked means the brokerage already includes tax, whose part is x·tax/(100+tax).
+            ' With tax 10, 1100 becomes 1100 - 100 = 1000; with 8, 1080 becomes 1000.
+            tax = TextBox10.Text * tax / (100 + tax)
             TextBox10.Text = TextBox10.Text - tax
 
         ElseIf CheckBox2.Checked = False Then

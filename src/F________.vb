@@ -264,7 +264,7 @@ Public Class F_受注キャンセル
 
             Dim br2 As String
             ' The header row is removed only after every line is gone.
-            br2 = " DELETE FROM 受注 WHERE ID = @id"
+            br2 = " DELETE FROM 受注 WHERE 受注ID = @id"
             cmd = New SQLiteCommand(br2, cn)
             cmd.Parameters.AddWithValue("@id", Label1.Text)
             cmd.ExecuteNonQuery()

@@ -107,7 +107,6 @@ Partial Class F_メニュー
         '
         'Button8
         '
-        Me.Button8.Enabled = False
         Me.Button8.Location = New System.Drawing.Point(12, 12)
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(200, 32)
@@ -117,7 +116,6 @@ Partial Class F_メニュー
         '
         'Button9
         '
-        Me.Button9.Enabled = False
         Me.Button9.Location = New System.Drawing.Point(12, 50)
         Me.Button9.Name = "Button9"
         Me.Button9.Size = New System.Drawing.Size(200, 32)
@@ -127,7 +125,6 @@ Partial Class F_メニュー
         '
         'Button10
         '
-        Me.Button10.Enabled = False
         Me.Button10.Location = New System.Drawing.Point(12, 88)
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(200, 32)
@@ -137,7 +134,6 @@ Partial Class F_メニュー
         '
         'Button11
         '
-        Me.Button11.Enabled = False
         Me.Button11.Location = New System.Drawing.Point(12, 126)
         Me.Button11.Name = "Button11"
         Me.Button11.Size = New System.Drawing.Size(200, 32)

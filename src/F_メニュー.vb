@@ -16,4 +16,20 @@ Public Class F_メニュー
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         開く(New F_CSVインポート)
     End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        開く(New F_受注)
+    End Sub
+
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        開く(New F_仮受注)
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        開く(New F_請求)
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        開く(New F_領収)
+    End Sub
 End Class
