@@ -593,7 +593,8 @@ Public Class F_請求
 
                 ' MultiSelect is off, so this removes at most the one selected row.
                 For Each row In DataGridView1.SelectedRows
-                    If Not row.IsNewRow Then DataGridView1.Rows.Remove(row)
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                    If Not row.IsNewRow Then BindingSource1.RemoveAt(row.Index)
                 Next
 
                 Dim result3 As DialogResult = MessageBox.Show("領収フォームへ移動しました。", "領収フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)

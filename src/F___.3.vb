@@ -358,7 +358,8 @@ Public Class F_受注
                     '追加行でない場合のみ
                     If (Not r.IsNewRow) Then
                         'DataGridView1から削除
-                        Me.DataGridView1.Rows.Remove(r)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        BindingSource1.RemoveAt(r.Index)
                     End If
                 Next
                 '完了

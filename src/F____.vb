@@ -537,7 +537,8 @@ Public Class F_仮受注
             ' reload.
             For Each row As DataGridViewRow In DataGridView1.SelectedRows
                 If row.IsNewRow = False Then
-                    DataGridView1.Rows.Remove(row)
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                    BindingSource1.RemoveAt(row.Index)
                 End If
             Next
 

@@ -386,7 +386,8 @@ Public Class F_受注登録
                 ' Fill below adds rows to the existing t_受注明細 table. The rows already shown are
                 ' removed first, so the refill does not list earlier lines a second time.
                 For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                    DataGridView1.Rows.RemoveAt(0)
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                    BindingSource2.RemoveAt(0)
                 Next
             End If
             'リセットしたデータグリッドビューに追加した行を含め再度データを反映
@@ -729,7 +730,8 @@ Public Class F_受注登録
             ' The selected row is the last row, checked above.
             For Each row In DataGridView1.SelectedRows
                 If row.IsNewRow = False Then
-                    DataGridView1.Rows.Remove(row)
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                    BindingSource2.RemoveAt(row.Index)
                 End If
             Next
             MessageBox.Show("受注明細を削除しました。", "受注明細削除", MessageBoxButtons.OK, MessageBoxIcon.Information)

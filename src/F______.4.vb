@@ -417,7 +417,8 @@ Public Class F_仮受注登録
         ' t_受注明細 table.
         If DataGridView1.Rows.Count > 0 Then
             For iRow As Integer = 0 To DataGridView1.Rows.Count - 1
-                DataGridView1.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                BindingSource2.RemoveAt(0)
             Next
         End If
 
@@ -752,7 +753,8 @@ Public Class F_仮受注登録
 
                 For Each row As DataGridViewRow In DataGridView1.SelectedRows
                     If row.IsNewRow = False Then
-                        DataGridView1.Rows.Remove(row)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        BindingSource2.RemoveAt(row.Index)
                     End If
                 Next
 

@@ -92,7 +92,7 @@ Public Class F_受注キャンセル
                     'まずは品目テーブルに明細葉の数量を返す
                     '型の変換も必要かもしれない。
                     '品目テーブルから現在の在庫数を持ってくる  DataGridView2　にデータ取得
-                    If DataGridView2.RowCount <> 0 Then DataGridView2.Rows.RemoveAt(0)
+                    If DataGridView2.RowCount <> 0 Then BindingSource2.RemoveAt(0)
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE ID = @id", cn)
                     dadp.SelectCommand.Parameters.AddWithValue("@id", Label7.Text)
                     dadp.Fill(品目set, "t_品目")
@@ -102,7 +102,7 @@ Public Class F_受注キャンセル
                     Label8.DataBindings.Add(New Binding("Text", BindingSource2, "在庫数"))  'label8に品目テーブルから在庫数を取得
 
                     '同様に残数を持ってくる
-                    If DataGridView3.RowCount <> 0 Then DataGridView3.Rows.RemoveAt(0)
+                    If DataGridView3.RowCount <> 0 Then BindingSource3.RemoveAt(0)
                     dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE ID = @id", cn)
                     dadp.SelectCommand.Parameters.AddWithValue("@id", Label10.Text)
                     dadp.Fill(仕入set, "t_仕入")
@@ -151,7 +151,8 @@ Public Class F_受注キャンセル
                     For Each r As DataGridViewRow In DataGridView1.SelectedRows
                         '選択なのに最後行がSELECTされてる場合のガード
                         If False = r.IsNewRow Then
-                            DataGridView1.Rows.Remove(r)
+                            'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                            BindingSource1.RemoveAt(r.Index)
                         End If
                     Next
 
@@ -188,7 +189,7 @@ Public Class F_受注キャンセル
 
 
                     '品目テーブルから現在の在庫数を持ってくる  DataGridView2　にデータ取得
-                    If DataGridView2.RowCount <> 0 Then DataGridView2.Rows.RemoveAt(0)
+                    If DataGridView2.RowCount <> 0 Then BindingSource2.RemoveAt(0)
                     ' cn is closed at this point. Fill opens and closes a closed connection on its
                     ' own.
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE ID = @id", cn)
@@ -201,7 +202,7 @@ Public Class F_受注キャンセル
 
                     '同様に残数を持ってくる
                     'データグリッドの更新
-                    If DataGridView3.RowCount <> 0 Then DataGridView3.Rows.RemoveAt(0)
+                    If DataGridView3.RowCount <> 0 Then BindingSource3.RemoveAt(0)
 
                     ' ExecuteNonQuery below needs an open connection, unlike Fill.
                     cn.Open()
@@ -244,7 +245,8 @@ Public Class F_受注キャンセル
                     For Each r As DataGridViewRow In DataGridView1.SelectedRows
                         '選択なのに最後行がSELECTされてる場合のガード
                         If False = r.IsNewRow Then
-                            DataGridView1.Rows.Remove(r)
+                            'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                            BindingSource1.RemoveAt(r.Index)
                         End If
                     Next
 
@@ -283,7 +285,7 @@ Public Class F_受注キャンセル
     ''' </summary>
     Private Sub Label7_TextChanged(sender As Object, e As EventArgs) Handles Label7.TextChanged
         '品目テーブル再取得
-        If DataGridView2.RowCount <> 0 Then DataGridView2.Rows.RemoveAt(0)
+        If DataGridView2.RowCount <> 0 Then BindingSource2.RemoveAt(0)
         cn.Open()
         dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE ID = @id", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@id", Label7.Text)
@@ -301,7 +303,7 @@ Public Class F_受注キャンセル
     ''' </summary>
     Private Sub Label10_TextChanged(sender As Object, e As EventArgs) Handles Label10.TextChanged
         '仕入テーブル再取得
-        If DataGridView3.RowCount <> 0 Then DataGridView3.Rows.RemoveAt(0)
+        If DataGridView3.RowCount <> 0 Then BindingSource3.RemoveAt(0)
         cn.Open()
         dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE ID = @id", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@id", Label10.Text)
