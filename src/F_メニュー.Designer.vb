@@ -67,7 +67,6 @@ Partial Class F_メニュー
         '
         'Button4
         '
-        Me.Button4.Enabled = False
         Me.Button4.Location = New System.Drawing.Point(230, 12)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(200, 32)
@@ -77,7 +76,6 @@ Partial Class F_メニュー
         '
         'Button5
         '
-        Me.Button5.Enabled = False
         Me.Button5.Location = New System.Drawing.Point(230, 88)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(200, 32)
@@ -87,7 +85,6 @@ Partial Class F_メニュー
         '
         'Button6
         '
-        Me.Button6.Enabled = False
         Me.Button6.Location = New System.Drawing.Point(230, 126)
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(200, 32)
@@ -97,7 +94,6 @@ Partial Class F_メニュー
         '
         'Button7
         '
-        Me.Button7.Enabled = False
         Me.Button7.Location = New System.Drawing.Point(230, 164)
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(200, 32)

@@ -16,4 +16,20 @@ Public Class F_メニュー
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         開く(New F_CSVインポート)
     End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        開く(New M_取引先)
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        開く(New M_受注元)
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        開く(New M_仕入先)
+    End Sub
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        開く(New M_管理番号)
+    End Sub
 End Class

@@ -95,7 +95,7 @@ Public Class M_受注元
                         selectedCount -= 1
                     End If
                     '列名を書く
-                    sw.WriteLine("id,受注元,仲介金率,仲介手数料,備考")
+                    sw.WriteLine("id,受注元,仲介金率,仲介手数料,備考,委託金率,委託手数料")
 
                     For i As Integer = 0 To selectedCount - 1
                         Dim colValues As New List(Of String)
@@ -125,12 +125,12 @@ Public Class M_受注元
         ' Label2 keeps its designer text "ID" until the binding supplies a row's ID, so that text
         ' means no row is current.
         If Label2.Text = "ID" OrElse DataGridView1.RowCount = 0 Then
-            MessageBox.Show("削除する情報が選択されていません。", "受注元情報削除", vbOKOnly, MessageBoxIcon.Error)
+            MessageBox.Show("削除する情報が選択されていません。", "受注元情報削除", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         Else
             If (MessageBox.Show("受注元情報を削除します。",
                     "受注元情報削除",
-                    vbOKCancel, MessageBoxIcon.Information) = vbOK) Then
+                    MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = vbOK) Then
 
                 cn.Open()
                 Try
@@ -147,10 +147,10 @@ Public Class M_受注元
                         If (Not row.IsNewRow) Then DataGridView1.Rows.Remove(row)
 
                     Next
-                    MessageBox.Show("受注元情報を削除しました。", "受注元情報削除", vbOKOnly, MessageBoxIcon.Information)
+                    MessageBox.Show("受注元情報を削除しました。", "受注元情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     cn.Close()
-                    MessageBox.Show("受注元情報を消去できませんでした。", "エラーコード：M_受注元_削除TSMI-C", vbOKOnly, MessageBoxIcon.Error)
+                    MessageBox.Show("受注元情報を消去できませんでした。", "エラーコード：M_受注元_削除TSMI-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End Try
             End If
@@ -159,7 +159,7 @@ Public Class M_受注元
 
     Private Sub 編集ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 編集ToolStripMenuItem.Click
         If Label2.Text = "ID" OrElse DataGridView1.RowCount = 0 Then
-            MessageBox.Show("編集する情報が選択されていません。", "受注元情報削除", vbOKOnly, MessageBoxIcon.Error)
+            MessageBox.Show("編集する情報が選択されていません。", "受注元情報削除", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
         Dim frm = New M_受注元_編集
