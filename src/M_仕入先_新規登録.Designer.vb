@@ -40,9 +40,9 @@ Partial Class M_仕入先_新規登録
         ' Label1
         ' 
         Label1.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label1.Location = New Point(8, 22)
+        Label1.Location = New Point(8, 19)
         Label1.Name = "Label1"
-        Label1.Size = New Size(100, 20)
+        Label1.Size = New Size(100, 27)
         Label1.TextAlign = ContentAlignment.MiddleRight
         Label1.Text = "*仕入先名："
         ' 
@@ -59,9 +59,9 @@ Partial Class M_仕入先_新規登録
         ' Label3
         ' 
         Label3.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label3.Location = New Point(8, 55)
+        Label3.Location = New Point(8, 52)
         Label3.Name = "Label3"
-        Label3.Size = New Size(100, 20)
+        Label3.Size = New Size(100, 27)
         Label3.TextAlign = ContentAlignment.MiddleRight
         Label3.Text = "電話番号："
         ' 
@@ -78,9 +78,9 @@ Partial Class M_仕入先_新規登録
         ' Label4
         ' 
         Label4.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label4.Location = New Point(8, 88)
+        Label4.Location = New Point(8, 85)
         Label4.Name = "Label4"
-        Label4.Size = New Size(100, 20)
+        Label4.Size = New Size(100, 27)
         Label4.TextAlign = ContentAlignment.MiddleRight
         Label4.Text = "郵便番号："
         ' 
@@ -97,9 +97,9 @@ Partial Class M_仕入先_新規登録
         ' Label5
         ' 
         Label5.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label5.Location = New Point(8, 121)
+        Label5.Location = New Point(8, 118)
         Label5.Name = "Label5"
-        Label5.Size = New Size(100, 20)
+        Label5.Size = New Size(100, 27)
         Label5.TextAlign = ContentAlignment.MiddleRight
         Label5.Text = "住所："
         ' 
@@ -116,9 +116,9 @@ Partial Class M_仕入先_新規登録
         ' Label7
         ' 
         Label7.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label7.Location = New Point(8, 154)
+        Label7.Location = New Point(8, 151)
         Label7.Name = "Label7"
-        Label7.Size = New Size(100, 20)
+        Label7.Size = New Size(100, 27)
         Label7.TextAlign = ContentAlignment.MiddleRight
         Label7.Text = "仕入先メモ："
         ' 

@@ -42,9 +42,9 @@ Partial Class M_仕入先_編集
         ' Label1
         ' 
         Label1.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label1.Location = New Point(8, 22)
+        Label1.Location = New Point(8, 19)
         Label1.Name = "Label1"
-        Label1.Size = New Size(100, 20)
+        Label1.Size = New Size(100, 27)
         Label1.TextAlign = ContentAlignment.MiddleRight
         Label1.Text = "*仕入先名："
         ' 
@@ -61,9 +61,9 @@ Partial Class M_仕入先_編集
         ' Label3
         ' 
         Label3.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label3.Location = New Point(8, 55)
+        Label3.Location = New Point(8, 52)
         Label3.Name = "Label3"
-        Label3.Size = New Size(100, 20)
+        Label3.Size = New Size(100, 27)
         Label3.TextAlign = ContentAlignment.MiddleRight
         Label3.Text = "電話番号："
         ' 
@@ -80,9 +80,9 @@ Partial Class M_仕入先_編集
         ' Label4
         ' 
         Label4.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label4.Location = New Point(8, 88)
+        Label4.Location = New Point(8, 85)
         Label4.Name = "Label4"
-        Label4.Size = New Size(100, 20)
+        Label4.Size = New Size(100, 27)
         Label4.TextAlign = ContentAlignment.MiddleRight
         Label4.Text = "郵便番号："
         ' 
@@ -99,9 +99,9 @@ Partial Class M_仕入先_編集
         ' Label5
         ' 
         Label5.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label5.Location = New Point(8, 121)
+        Label5.Location = New Point(8, 118)
         Label5.Name = "Label5"
-        Label5.Size = New Size(100, 20)
+        Label5.Size = New Size(100, 27)
         Label5.TextAlign = ContentAlignment.MiddleRight
         Label5.Text = "住所："
         ' 
@@ -118,9 +118,9 @@ Partial Class M_仕入先_編集
         ' Label7
         ' 
         Label7.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label7.Location = New Point(8, 154)
+        Label7.Location = New Point(8, 151)
         Label7.Name = "Label7"
-        Label7.Size = New Size(100, 20)
+        Label7.Size = New Size(100, 27)
         Label7.TextAlign = ContentAlignment.MiddleRight
         Label7.Text = "仕入先メモ："
         ' 
@@ -138,9 +138,9 @@ Partial Class M_仕入先_編集
         ' Label8
         ' 
         Label8.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label8.Location = New Point(8, 235)
+        Label8.Location = New Point(8, 232)
         Label8.Name = "Label8"
-        Label8.Size = New Size(40, 20)
+        Label8.Size = New Size(40, 27)
         Label8.TextAlign = ContentAlignment.MiddleRight
         Label8.Text = "ID："
         ' 

@@ -47,9 +47,9 @@ Partial Class M_受注元_編集
         ' Label1
         ' 
         Label1.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label1.Location = New Point(8, 22)
+        Label1.Location = New Point(8, 19)
         Label1.Name = "Label1"
-        Label1.Size = New Size(100, 20)
+        Label1.Size = New Size(100, 27)
         Label1.TextAlign = ContentAlignment.MiddleRight
         Label1.Text = "*受注元："
         ' 
@@ -66,9 +66,9 @@ Partial Class M_受注元_編集
         ' Label3
         ' 
         Label3.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label3.Location = New Point(8, 55)
+        Label3.Location = New Point(8, 52)
         Label3.Name = "Label3"
-        Label3.Size = New Size(100, 20)
+        Label3.Size = New Size(100, 27)
         Label3.TextAlign = ContentAlignment.MiddleRight
         Label3.Text = "仲介金率："
         ' 
@@ -87,9 +87,9 @@ Partial Class M_受注元_編集
         ' Label4
         ' 
         Label4.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label4.Location = New Point(8, 88)
+        Label4.Location = New Point(8, 85)
         Label4.Name = "Label4"
-        Label4.Size = New Size(100, 20)
+        Label4.Size = New Size(100, 27)
         Label4.TextAlign = ContentAlignment.MiddleRight
         Label4.Text = "仲介手数料："
         ' 
@@ -108,9 +108,9 @@ Partial Class M_受注元_編集
         ' Label2
         ' 
         Label2.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label2.Location = New Point(8, 121)
+        Label2.Location = New Point(8, 118)
         Label2.Name = "Label2"
-        Label2.Size = New Size(100, 20)
+        Label2.Size = New Size(100, 27)
         Label2.TextAlign = ContentAlignment.MiddleRight
         Label2.Text = "委託金率："
         ' 
@@ -129,9 +129,9 @@ Partial Class M_受注元_編集
         ' Label5
         ' 
         Label5.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label5.Location = New Point(8, 154)
+        Label5.Location = New Point(8, 151)
         Label5.Name = "Label5"
-        Label5.Size = New Size(100, 20)
+        Label5.Size = New Size(100, 27)
         Label5.TextAlign = ContentAlignment.MiddleRight
         Label5.Text = "委託手数料："
         ' 
@@ -150,9 +150,9 @@ Partial Class M_受注元_編集
         ' Label7
         ' 
         Label7.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label7.Location = New Point(8, 187)
+        Label7.Location = New Point(8, 184)
         Label7.Name = "Label7"
-        Label7.Size = New Size(100, 20)
+        Label7.Size = New Size(100, 27)
         Label7.TextAlign = ContentAlignment.MiddleRight
         Label7.Text = "備考："
         ' 

@@ -34,9 +34,9 @@ Partial Class M_管理番号_新規登録
         ' Label1
         ' 
         Label1.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label1.Location = New Point(8, 22)
+        Label1.Location = New Point(8, 19)
         Label1.Name = "Label1"
-        Label1.Size = New Size(100, 20)
+        Label1.Size = New Size(100, 27)
         Label1.TextAlign = ContentAlignment.MiddleRight
         Label1.Text = "*管理ID："
         ' 
@@ -53,9 +53,9 @@ Partial Class M_管理番号_新規登録
         ' Label5
         ' 
         Label5.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label5.Location = New Point(8, 55)
+        Label5.Location = New Point(8, 52)
         Label5.Name = "Label5"
-        Label5.Size = New Size(100, 20)
+        Label5.Size = New Size(100, 27)
         Label5.TextAlign = ContentAlignment.MiddleRight
         Label5.Text = "*分類名："
         ' 

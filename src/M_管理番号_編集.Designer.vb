@@ -36,9 +36,9 @@ Partial Class M_管理番号_編集
         ' Label1
         ' 
         Label1.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label1.Location = New Point(8, 22)
+        Label1.Location = New Point(8, 19)
         Label1.Name = "Label1"
-        Label1.Size = New Size(100, 20)
+        Label1.Size = New Size(100, 27)
         Label1.TextAlign = ContentAlignment.MiddleRight
         Label1.Text = "*管理ID："
         ' 
@@ -55,9 +55,9 @@ Partial Class M_管理番号_編集
         ' Label5
         ' 
         Label5.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label5.Location = New Point(8, 55)
+        Label5.Location = New Point(8, 52)
         Label5.Name = "Label5"
-        Label5.Size = New Size(100, 20)
+        Label5.Size = New Size(100, 27)
         Label5.TextAlign = ContentAlignment.MiddleRight
         Label5.Text = "*分類名："
         ' 
@@ -74,9 +74,9 @@ Partial Class M_管理番号_編集
         ' Label8
         ' 
         Label8.Font = New Font("メイリオ", 9.75F, FontStyle.Regular, GraphicsUnit.Point, CByte(128))
-        Label8.Location = New Point(8, 106)
+        Label8.Location = New Point(8, 103)
         Label8.Name = "Label8"
-        Label8.Size = New Size(40, 20)
+        Label8.Size = New Size(40, 27)
         Label8.TextAlign = ContentAlignment.MiddleRight
         Label8.Text = "ID："
         ' 
