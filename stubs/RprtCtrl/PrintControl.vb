@@ -1,0 +1,86 @@
+' スタブ: 入手できない帳票コントロール ライブラリ RprtCtrl の代わり。
+' 呼び出し側が使うメンバーだけを持つ。OpenFile で .rpr 書式 (G_ERM.帳票レイアウト.vb に説明) を読み、
+' SetText / SetTableCellText で値を入れ、PrintPage で用紙に描く。
+Imports RprtCtrl.G_ERM
+
+Public Class PrintControl
+    Inherits Control
+
+    Private レイアウト As New 帳票レイアウト
+    ' 欄名 (表のセルは "表名/セル名") → 印刷する文字
+    Private ReadOnly 値 As New Dictionary(Of String, String)
+
+    ' レイアウトを読み込む (相対パスは作業フォルダーから)。前の値は消える
+    Public Sub OpenFile(path As String)
+        レイアウト = 帳票レイアウト.読み込み(path)
+        値.Clear()
+    End Sub
+
+    Public Sub SetText(name As String, value As Object)
+        値(欄(name, Nothing)) = 文字(value)
+    End Sub
+
+    Public Sub SetTableCellText(table As String, cell As String, value As Object)
+        値(欄(table, cell)) = 文字(value)
+    End Sub
+
+    ' 入っている値 (テストから確かめる用)。無ければ Nothing
+    Public Function GetText(name As String) As String
+        Dim s As String = Nothing
+        値.TryGetValue(name, s)
+        Return s
+    End Function
+
+    Public Function GetTableCellText(table As String, cell As String) As String
+        Return GetText(table & "/" & cell)
+    End Function
+
+    ' レイアウトと値を描く (mm 単位、原点は用紙の左上)
+    Public Sub PrintPage(g As Graphics)
+        Dim 状態 = g.Save()
+        g.PageUnit = GraphicsUnit.Millimeter
+        For Each 要素 As 帳票要素 In レイアウト.要素
+            Select Case 要素.種類
+                Case "line"
+                    Using p As New Pen(Color.Black, 要素.太さ)
+                        g.DrawLine(p, 要素.X, 要素.Y, 要素.幅, 要素.高さ)
+                    End Using
+                Case "box"
+                    Using p As New Pen(Color.Black, 要素.太さ)
+                        g.DrawRectangle(p, 要素.X, 要素.Y, 要素.幅, 要素.高さ)
+                    End Using
+                Case "label"
+                    文字を描く(g, 要素, 要素.文字)
+                Case Else
+                    Dim s As String = Nothing
+                    If 値.TryGetValue(要素.キー, s) Then 文字を描く(g, 要素, s)
+            End Select
+        Next
+        g.Restore(状態)
+    End Sub
+
+    Private Sub 文字を描く(g As Graphics, 要素 As 帳票要素, s As String)
+        Using f As New Font(レイアウト.フォント, 要素.文字サイズ, If(要素.太字, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point),
+              sf As New StringFormat()
+            sf.Alignment = If(要素.寄せ = "R", StringAlignment.Far, If(要素.寄せ = "C", StringAlignment.Center, StringAlignment.Near))
+            sf.LineAlignment = StringAlignment.Center
+            sf.Trimming = StringTrimming.Character
+            g.DrawString(s, f, Brushes.Black, New RectangleF(要素.X, 要素.Y, 要素.幅, 要素.高さ), sf)
+        End Using
+    End Sub
+
+    ' レイアウトに無い欄は例外にする (テンプレートの誤りを隠さない)
+    Private Function 欄(名前 As String, セル As String) As String
+        Dim キー As String = If(セル Is Nothing, 名前, 名前 & "/" & セル)
+        If Not レイアウト.キー.Contains(キー) Then
+            Throw New ArgumentException("帳票 " & レイアウト.ファイル & " に欄 " & キー & " がありません。")
+        End If
+        Return キー
+    End Function
+
+    ' DBNull / Nothing は空文字、それ以外は文字列の形
+    Private Shared Function 文字(value As Object) As String
+        If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
+        Return Convert.ToString(value)
+    End Function
+End Class
