@@ -15,9 +15,9 @@ Partial Public Class F_納品書作成
 
     '印刷書式作成用　2023/10/28
     Dim printFont As Font
-    Dim cn As SQLiteConnection
+    Dim cn As New SQLiteConnection("Data Source = data.db")
     Dim dadp As SQLiteDataAdapter
-    Dim 受注明細set As DataSet
+    Dim 受注明細set As New DataSet("t_受注明細")
     Dim cmd As SQLiteCommand
     Dim ipagenum As Integer
 

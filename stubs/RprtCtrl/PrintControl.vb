@@ -1,5 +1,5 @@
 ' スタブ: 入手できない帳票コントロール ライブラリ RprtCtrl の代わり。
-' 呼び出し側が使うメンバーだけを持つ。OpenFile で .rpr 書式 (G_ERM.帳票レイアウト.vb に説明) を読み、
+' 呼び出し側が使うメンバーだけを持つ。OpenFile で .rpr 書式 (帳票レイアウト.vb に説明) を読み、
 ' SetText / SetTableCellText で値を入れ、PrintPage で用紙に描く。
 Imports RprtCtrl.G_ERM
 
@@ -35,37 +35,45 @@ Public Class PrintControl
         Return GetText(table & "/" & cell)
     End Function
 
-    ' レイアウトと値を描く (mm 単位、原点は用紙の左上)
+    ' レイアウトと値を描く。A4 (寸法は mm) の用紙を 200 dpi の画像に描いてから Graphics に貼る
+    ' (Mono の libgdiplus は印刷の Graphics に枠つきの文字を描かず、PageUnit の mm も文字には効かないため)
     Public Sub PrintPage(g As Graphics)
-        Dim 状態 = g.Save()
-        g.PageUnit = GraphicsUnit.Millimeter
-        For Each 要素 As 帳票要素 In レイアウト.要素
-            Select Case 要素.種類
-                Case "line"
-                    Using p As New Pen(Color.Black, 要素.太さ)
-                        g.DrawLine(p, 要素.X, 要素.Y, 要素.幅, 要素.高さ)
-                    End Using
-                Case "box"
-                    Using p As New Pen(Color.Black, 要素.太さ)
-                        g.DrawRectangle(p, 要素.X, 要素.Y, 要素.幅, 要素.高さ)
-                    End Using
-                Case "label"
-                    文字を描く(g, 要素, 要素.文字)
-                Case Else
-                    Dim s As String = Nothing
-                    If 値.TryGetValue(要素.キー, s) Then 文字を描く(g, 要素, s)
-            End Select
-        Next
-        g.Restore(状態)
+        Const dpi As Single = 200
+        Dim 倍率 As Single = dpi / 25.4F
+        Using 画像 As New Bitmap(CInt(210 * 倍率), CInt(297 * 倍率)),
+              h As Graphics = Graphics.FromImage(画像)
+            h.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            h.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+            For Each 要素 As 帳票要素 In レイアウト.要素
+                Dim 枠 As New RectangleF(要素.X * 倍率, 要素.Y * 倍率, 要素.幅 * 倍率, 要素.高さ * 倍率)
+                Select Case 要素.種類
+                    Case "line"
+                        Using p As New Pen(Color.Black, 要素.太さ * 倍率)
+                            h.DrawLine(p, 枠.X, 枠.Y, 枠.Width, 枠.Height) '線は x1 y1 x2 y2
+                        End Using
+                    Case "box"
+                        Using p As New Pen(Color.Black, 要素.太さ * 倍率)
+                            h.DrawRectangle(p, 枠.X, 枠.Y, 枠.Width, 枠.Height)
+                        End Using
+                    Case "label"
+                        文字を描く(h, 要素, 要素.文字, 枠, dpi)
+                    Case Else
+                        Dim s As String = Nothing
+                        If 値.TryGetValue(要素.キー, s) Then 文字を描く(h, 要素, s, 枠, dpi)
+                End Select
+            Next
+            ' 印刷の Graphics の単位は 1/100 インチ (Display)
+            g.DrawImage(画像, New RectangleF(0, 0, 210 / 0.254F, 297 / 0.254F))
+        End Using
     End Sub
 
-    Private Sub 文字を描く(g As Graphics, 要素 As 帳票要素, s As String)
-        Using f As New Font(レイアウト.フォント, 要素.文字サイズ, If(要素.太字, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point),
+    Private Sub 文字を描く(g As Graphics, 要素 As 帳票要素, s As String, 枠 As RectangleF, dpi As Single)
+        Using f As New Font(レイアウト.フォント, 要素.文字サイズ * dpi / 72, If(要素.太字, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Pixel),
               sf As New StringFormat()
-            sf.Alignment = If(要素.寄せ = "R", StringAlignment.Far, If(要素.寄せ = "C", StringAlignment.Center, StringAlignment.Near))
-            sf.LineAlignment = StringAlignment.Center
+            sf.Alignment = If(要素.寄せ.StartsWith("R"), StringAlignment.Far, If(要素.寄せ.StartsWith("C"), StringAlignment.Center, StringAlignment.Near))
+            sf.LineAlignment = If(要素.寄せ.EndsWith("T"), StringAlignment.Near, StringAlignment.Center)
             sf.Trimming = StringTrimming.Character
-            g.DrawString(s, f, Brushes.Black, New RectangleF(要素.X, 要素.Y, 要素.幅, 要素.高さ), sf)
+            g.DrawString(s, f, Brushes.Black, 枠, sf)
         End Using
     End Sub
 
