@@ -272,7 +272,8 @@ Public Class F_領収
     Private Sub Label3_TextChanged(sender As Object, e As EventArgs) Handles Label3.TextChanged
         If DataGridView2.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                BindingSource2.RemoveAt(0)
             Next
         End If
 

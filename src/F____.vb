@@ -295,7 +295,8 @@ Public Class F_仮受注
         Dim i As Integer
         If DataGridView2.Rows.Count > 0 Then
             For i = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                BindingSource2.RemoveAt(0)
             Next
         End If
 

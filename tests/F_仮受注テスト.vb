@@ -15,16 +15,19 @@ Public Class F_仮受注テスト
             f.削除ToolStripMenuItem.PerformClick()
             Assert.Equal("見積明細削除|見積明細を削除しました。", m.表示.Last())
             Assert.Equal("7/7", 在庫と残数())
+            '削除のあとも明細を続けて登録できる
+            明細登録(f, 1)
+            Assert.Equal("6/6", 在庫と残数())
             f.Button5.PerformClick()
         End Using
-        Assert.Equal("3000/240/324/0/1", SQL値("SELECT 合計金額 || '/' || 合計消費税 || '/' || 合計仲介金 || '/' || 見積flg || '/' || count(*) FROM 受注"))
+        Assert.Equal("4000/320/432/0/1", SQL値("SELECT 合計金額 || '/' || 合計消費税 || '/' || 合計仲介金 || '/' || 見積flg || '/' || count(*) FROM 受注"))
         Assert.Equal(1, 一覧.DataGridView1.RowCount)
 
         一覧.ToolStripTextBox1.Text = "20261201"
         Using m As New メッセージ応答()
             一覧.ToolStripMenuItem1.PerformClick()
         End Using
-        Assert.Equal("2026/12/01/1/1", SQL値("SELECT 受注日 || '/' || 見積flg || '/' || (SELECT group_concat(見積flg) FROM 受注明細) FROM 受注"))
+        Assert.Equal("2026/12/01/1/1,1", SQL値("SELECT 受注日 || '/' || 見積flg || '/' || (SELECT group_concat(見積flg) FROM 受注明細) FROM 受注"))
         Assert.Equal(0, 一覧.DataGridView1.RowCount)
         一覧.Close()
     End Sub

@@ -99,3 +99,19 @@ Public Class 画面応答(Of T As Form)
         タイマー.Dispose()
     End Sub
 End Class
+
+' 日本語の環境（日付は yyyy/MM/dd）で動かし、終わったら元に戻す。
+' Mono の DateTimePicker は Text を表示の書式でしか読まないので、日付を結び付ける画面はこの中で開く
+Public Class 日本語環境
+    Implements IDisposable
+
+    Private ReadOnly 元 As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = 元
+    End Sub
+End Class
