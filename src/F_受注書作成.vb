@@ -1,0 +1,109 @@
+Imports System.Data.SQLite
+Imports Microsoft.Win32.Registry
+
+'受注書の印刷（F_受注 の「受注書作成」から開く）
+Partial Public Class F_受注書作成
+
+    Dim cn As New SQLiteConnection("Data Source = data.db")
+    Dim dadp As SQLiteDataAdapter
+    Dim 受注明細set As New DataSet("t_受注明細")
+    Dim ipagenum As Integer
+
+    Private Sub F_受注書作成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Label1.Hide()
+        DataGridView1.RowTemplate.Height = 30
+
+        '明細を品目・単価ごとにまとめる（Label1 = 受注ID）
+        cn.Open()
+        dadp = New SQLiteDataAdapter("SELECT 品目, 単価, SUM(数量) AS 数量, SUM(小計金額) AS 小計金額, SUM(消費税額) AS 消費税額 FROM 受注明細 WHERE 受注ID = @orderId GROUP BY 品目, 単価 ORDER BY ID ASC", cn)
+        dadp.SelectCommand.Parameters.AddWithValue("@orderId", Label1.Text)
+        dadp.Fill(受注明細set, "t_受注明細")
+        DataGridView1.DataSource = 受注明細set.Tables("t_受注明細")
+        cn.Close()
+
+        '0 品目, 1 単価, 2 数量, 3 小計金額, 4 消費税額
+        DataGridView1.Columns(0).Width = 400
+        DataGridView1.Columns(1).Width = 80
+        DataGridView1.Columns(2).Width = 40
+        DataGridView1.Columns(3).Width = 80
+        DataGridView1.Columns(4).Width = 80
+        For Each column As DataGridViewColumn In DataGridView1.Columns
+            column.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
+        DataGridView1.ClearSelection()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
+    '印刷プレビュー（受注書は記録する日付が無いので、そのまま印刷する）
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        If TextBox1.TextLength = 0 OrElse TextBox2.TextLength = 0 Then
+            MessageBox.Show("未入力項目があります。", "受注書作成", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        Try
+            ipagenum = 0
+            PrintPreviewDialog1.StartPosition = FormStartPosition.CenterScreen
+            PrintPreviewDialog1.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show("受注書の印刷が実行できませんでした。", "エラーコード : F_受注書作成-B2-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Close()
+        End Try
+    End Sub
+
+    '1 ページ目 oc.rpr に見出しと 10 行まで、11 行以上なら 2 ページ目 oc_2.rpr に 11～30 行目
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim cname As String = GetValue("HKEY_CURRENT_USER\Software\dsm", "cname", "自社名")
+        Dim cadd As String = GetValue("HKEY_CURRENT_USER\Software\dsm", "cadd", "自社住所")
+        Dim pagenum As Integer = If(DataGridView1.RowCount <= 10, 1, 2)
+        Try
+            ipagenum += 1
+            If ipagenum = 1 Then
+                PrintControl1.OpenFile("oc.rpr")
+                PrintControl1.SetText("page", "1/" & pagenum)
+                PrintControl1.SetText("受注書番号", TextBox2.Text)
+                PrintControl1.SetText("受注日", DateTimePicker2.Text)
+                PrintControl1.SetTableCellText("Table4", "宛名", TextBox1.Text)
+                PrintControl1.SetText("敬称", ComboBox1.Text)
+                PrintControl1.SetText("Text1", cname)
+                PrintControl1.SetTableCellText("Table5", "住所", cadd)
+                PrintControl1.SetText("備考", TextBox3.Text)
+                '小計・消費税・合計は明細から足し直す
+                Dim total As Long = 0
+                Dim tax As Long = 0
+                For Each row As DataGridViewRow In DataGridView1.Rows
+                    total += CLng(row.Cells("小計金額").Value)
+                    tax += CLng(row.Cells("消費税額").Value)
+                Next
+                PrintControl1.SetText("受注金額", "￥" & Format(total + tax, "#,0") & "-")
+                PrintControl1.SetText("小計", Format(total, "#,0"))
+                PrintControl1.SetText("消費税", Format(tax, "#,0"))
+                PrintControl1.SetText("合計", Format(total + tax, "#,0"))
+                明細(0, 10)
+            Else
+                PrintControl1.OpenFile("oc_2.rpr")
+                PrintControl1.SetText("page", "2/" & pagenum)
+                PrintControl1.SetText("受注書番号", TextBox2.Text & "-02")
+                明細(10, 30)
+            End If
+            e.HasMorePages = (ipagenum = 1 AndAlso DataGridView1.RowCount > 10)
+            If Not e.HasMorePages Then ipagenum = 0
+            PrintControl1.PrintPage(e.Graphics)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    '明細の first 行目から last 行目の手前までを Table1 の i/p/q/a 1～ に入れる
+    Private Sub 明細(first As Integer, last As Integer)
+        For r As Integer = first To Math.Min(last, DataGridView1.RowCount) - 1
+            Dim n As String = CStr(r - first + 1)
+            PrintControl1.SetTableCellText("Table1", "i" & n, DataGridView1.Item(0, r).Value)
+            PrintControl1.SetTableCellText("Table1", "p" & n, Format(DataGridView1.Item(1, r).Value, "#,0"))
+            PrintControl1.SetTableCellText("Table1", "q" & n, DataGridView1.Item(2, r).Value)
+            PrintControl1.SetTableCellText("Table1", "a" & n, Format(DataGridView1.Item(3, r).Value, "#,0"))
+        Next
+    End Sub
+End Class
