@@ -53,7 +53,7 @@ Partial Public Class F_見積書作成
         End Try
     End Sub
 
-    '1 ページ目 es.rpr に見出しと 10 行まで、11 行以上なら 2 ページ目 es_2.rpr に 11～30 行目
+    '1 ページ目 quote.rpr に見出しと 10 行まで、11 行以上なら 2 ページ目 quote_2.rpr に 11～30 行目
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim cname As String = GetValue("HKEY_CURRENT_USER\Software\dsm", "cname", "自社名")
         Dim cadd As String = GetValue("HKEY_CURRENT_USER\Software\dsm", "cadd", "自社住所")
@@ -61,7 +61,7 @@ Partial Public Class F_見積書作成
         Try
             ipagenum += 1
             If ipagenum = 1 Then
-                PrintControl1.OpenFile("es.rpr")
+                PrintControl1.OpenFile("quote.rpr")
                 PrintControl1.SetText("page", "1/" & pagenum)
                 PrintControl1.SetText("見積書番号", TextBox2.Text)
                 PrintControl1.SetText("見積日", DateTimePicker2.Text)
@@ -84,7 +84,7 @@ Partial Public Class F_見積書作成
                 PrintControl1.SetText("合計", Format(total + tax, "#,0"))
                 明細(0, 10)
             Else
-                PrintControl1.OpenFile("es_2.rpr")
+                PrintControl1.OpenFile("quote_2.rpr")
                 PrintControl1.SetText("page", "2/" & pagenum)
                 PrintControl1.SetText("見積書番号", TextBox2.Text & "-02")
                 明細(10, 30)
@@ -97,7 +97,7 @@ Partial Public Class F_見積書作成
         End Try
     End Sub
 
-    '明細の first 行目から last 行目の手前までを Table1 の i/p/q/a 1～ に入れる
+    '明細の first 行目から last 行目の手前までを Table1 の i/p/q/a/t 1～ に入れる
     Private Sub 明細(first As Integer, last As Integer)
         For r As Integer = first To Math.Min(last, DataGridView1.RowCount) - 1
             Dim n As String = CStr(r - first + 1)
@@ -105,6 +105,7 @@ Partial Public Class F_見積書作成
             PrintControl1.SetTableCellText("Table1", "p" & n, Format(DataGridView1.Item(1, r).Value, "#,0"))
             PrintControl1.SetTableCellText("Table1", "q" & n, DataGridView1.Item(2, r).Value)
             PrintControl1.SetTableCellText("Table1", "a" & n, Format(DataGridView1.Item(3, r).Value, "#,0"))
+            PrintControl1.SetTableCellText("Table1", "t" & n, Format(DataGridView1.Item(4, r).Value, "#,0"))
         Next
     End Sub
 End Class
