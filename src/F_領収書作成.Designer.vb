@@ -162,7 +162,7 @@ Partial Class F_領収書作成
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(20, 24)
         Me.Label9.TabIndex = 12
-        Me.Label9.Text = "￥"
+        Me.Label9.Text = "¥"
         '
         'DataGridView1
         '
