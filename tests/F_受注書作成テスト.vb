@@ -19,7 +19,7 @@ Public Class F_受注書作成テスト
 
         Dim ページ As New List(Of String)
         AddHandler f.PrintDocument1.PrintPage,
-            Sub(s, e) ページ.Add(String.Join("|", f.PrintControl1.GetText("page"), f.PrintControl1.GetText("受注書番号"), f.PrintControl1.GetTableCellText("Table1", "i1"), f.PrintControl1.GetTableCellText("Table1", "i3"), f.PrintControl1.GetText("合計")))
+            Sub(s, e) ページ.Add(String.Join("|", 帳票値(f.PrintControl1, "page"), 帳票値(f.PrintControl1, "受注書番号"), 帳票値(f.PrintControl1, "Table1", "i1"), 帳票値(f.PrintControl1, "Table1", "i3"), 帳票値(f.PrintControl1, "合計")))
         Using m As New メッセージ応答(), p As New プレビュー応答()
             f.Button2.PerformClick()   '受注書番号が空
             Assert.Equal("受注書作成|未入力項目があります。", m.表示.Single())

@@ -39,8 +39,8 @@ Public Class F_納品書作成テスト
 
         ' 金額あり: ページごとに欄の値を控える
         Dim ページ As New List(Of String)
-        AddHandler f.PrintDocument1.PrintPage, Sub(s, e) ページ.Add(String.Join("|", {"page", "納品書番号", "合計"}.Select(Function(n) f.PrintControl1.GetText(n))) & "|" &
-                                                                 String.Join("|", {"i1", "p1", "q1", "a1", "t1", "i2"}.Select(Function(c) f.PrintControl1.GetTableCellText("Table1", c))))
+        AddHandler f.PrintDocument1.PrintPage, Sub(s, e) ページ.Add(String.Join("|", {"page", "納品書番号", "合計"}.Select(Function(n) 帳票値(f.PrintControl1, n))) & "|" &
+                                                                 String.Join("|", {"i1", "p1", "q1", "a1", "t1", "i2"}.Select(Function(c) 帳票値(f.PrintControl1, "Table1", c))))
         f.TextBox2.Text = "N-001"
         Using m As New メッセージ応答(), p As New プレビュー応答()
             f.Button2.PerformClick()
@@ -56,7 +56,7 @@ Public Class F_納品書作成テスト
         f.Close()
         f = 開く納品書("J1")
         Dim 数量 As New List(Of String)
-        AddHandler f.PrintDocument2.PrintPage, Sub(s, e) 数量.Add(f.PrintControl2.GetText("page") & "|" & f.PrintControl2.GetTableCellText("Table1", "q1") & "|" & f.PrintControl2.GetTableCellText("Table1", "i9"))
+        AddHandler f.PrintDocument2.PrintPage, Sub(s, e) 数量.Add(帳票値(f.PrintControl2, "page") & "|" & 帳票値(f.PrintControl2, "Table1", "q1") & "|" & 帳票値(f.PrintControl2, "Table1", "i9"))
         f.PrintDocument2.PrintController = New PreviewPrintController()
         Using m As New メッセージ応答()
             f.PrintDocument2.Print()

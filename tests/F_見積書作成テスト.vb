@@ -25,9 +25,9 @@ Public Class F_見積書作成テスト
             Assert.Equal(1, m.表示.Count)
         End Using
         Dim pc = f.PrintControl1
-        Assert.Equal("1/1|26112|山田商店|様|¥6,050-|¥5,500|¥550", String.Join("|", pc.GetText("page"), pc.GetText("見積書番号"), pc.GetTableCellText("Table4", "宛名"), pc.GetText("敬称"), pc.GetText("見積金額"), pc.GetText("小計"), pc.GetText("消費税")))
-        Assert.Equal("茶碗|1,000|5|5,000|500|湯呑", String.Join("|", pc.GetTableCellText("Table1", "i1"), pc.GetTableCellText("Table1", "p1"), pc.GetTableCellText("Table1", "q1"), pc.GetTableCellText("Table1", "a1"), pc.GetTableCellText("Table1", "t1"), pc.GetTableCellText("Table1", "i2")))
-        Assert.Null(pc.GetTableCellText("Table1", "i3"))
+        Assert.Equal("1/1|26112|山田商店|様|¥6,050-|¥5,500|¥550", String.Join("|", 帳票値(pc, "page"), 帳票値(pc, "見積書番号"), 帳票値(pc, "Table4", "宛名"), 帳票値(pc, "敬称"), 帳票値(pc, "見積金額"), 帳票値(pc, "小計"), 帳票値(pc, "消費税")))
+        Assert.Equal("茶碗|1,000|5|5,000|500|湯呑", String.Join("|", 帳票値(pc, "Table1", "i1"), 帳票値(pc, "Table1", "p1"), 帳票値(pc, "Table1", "q1"), 帳票値(pc, "Table1", "a1"), 帳票値(pc, "Table1", "t1"), 帳票値(pc, "Table1", "i2")))
+        Assert.Null(帳票値(pc, "Table1", "i3"))
         f.Close()
     End Sub
 End Class

@@ -28,8 +28,8 @@ Public Class F_請求書作成テスト
         Assert.IsType(Of DBNull)(SQL値("SELECT 請求書出力日 FROM 請求"))
 
         Dim ページ As New List(Of String)
-        AddHandler f.PrintDocument1.PrintPage, Sub(s, e) ページ.Add(String.Join("|", {"page", "請求書番号", "請求日", "支払期限", "敬称", "振込先", "小計", "消費税", "合計"}.Select(Function(n) f.PrintControl1.GetText(n))) & "|" &
-                                                                 f.PrintControl1.GetTableCellText("Table4", "宛名") & "|" & f.PrintControl1.GetTableCellText("Table1", "i3"))
+        AddHandler f.PrintDocument1.PrintPage, Sub(s, e) ページ.Add(String.Join("|", {"page", "請求書番号", "請求日", "支払期限", "敬称", "振込先", "小計", "消費税", "合計"}.Select(Function(n) 帳票値(f.PrintControl1, n))) & "|" &
+                                                                 帳票値(f.PrintControl1, "Table4", "宛名") & "|" & 帳票値(f.PrintControl1, "Table1", "i3"))
         f.TextBox1.Text = "佐藤"
         f.TextBox3.Text = "○○銀行"
         Using m As New メッセージ応答(), p As New プレビュー応答()

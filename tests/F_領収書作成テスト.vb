@@ -29,7 +29,7 @@ Public Class F_領収書作成テスト
         End Using
         Assert.Equal(CStr(Today), SQL値("SELECT 領収書出力日 FROM 請求 WHERE 受注ID = 'A1'"))
         Dim pc = f.PrintControl1
-        Assert.Equal("1/1|2601|山田|¥3,300-|但し お品代として|¥300|湯呑", String.Join("|", pc.GetText("page"), pc.GetText("領収書番号"), pc.GetTableCellText("Table4", "宛名"), pc.GetText("領収金額"), pc.GetText("但し書き"), pc.GetText("消費税"), pc.GetTableCellText("Table1", "i2")))
+        Assert.Equal("1/1|2601|山田|¥3,300-|但し お品代として|¥300|湯呑", String.Join("|", 帳票値(pc, "page"), 帳票値(pc, "領収書番号"), 帳票値(pc, "Table4", "宛名"), 帳票値(pc, "領収金額"), 帳票値(pc, "但し書き"), 帳票値(pc, "消費税"), 帳票値(pc, "Table1", "i2")))
         f.Close()
     End Sub
 End Class

@@ -8,6 +8,14 @@ Module 印刷補助
             File.Copy(f, Path.GetFileName(f), True)
         Next
     End Sub
+
+    ' 帳票コントロールに入った値 (欄名、表のセルは 表名・セル名)。入っていなければ Nothing
+    Public Function 帳票値(c As RprtCtrl.PrintControl, 欄 As String, Optional セル As String = Nothing) As String
+        Dim 値 = DirectCast(GetType(RprtCtrl.PrintControl).GetField("値", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), Dictionary(Of String, String))
+        Dim s As String = Nothing
+        値.TryGetValue(If(セル Is Nothing, 欄, 欄 & "/" & セル), s)
+        Return s
+    End Function
 End Module
 
 ' 開いた印刷プレビュー (ShowDialog) を、ページが描かれたあとで閉じる

@@ -24,17 +24,6 @@ Public Class PrintControl
         値(欄(table, cell)) = 文字(value)
     End Sub
 
-    ' 入っている値 (テストから確かめる用)。無ければ Nothing
-    Public Function GetText(name As String) As String
-        Dim s As String = Nothing
-        値.TryGetValue(name, s)
-        Return s
-    End Function
-
-    Public Function GetTableCellText(table As String, cell As String) As String
-        Return GetText(table & "/" & cell)
-    End Function
-
     ' レイアウトと値を描く。A4 (寸法は mm) の用紙を 200 dpi の画像に描いてから Graphics に貼る
     ' (Mono の libgdiplus は印刷の Graphics に枠つきの文字を描かず、PageUnit の mm も文字には効かないため)
     Public Sub PrintPage(g As Graphics)
