@@ -80,7 +80,6 @@ Public Class 画面応答(Of T As Form)
 
     Private WithEvents タイマー As New Timer With {.Interval = 50}
     Private ReadOnly 操作 As Action(Of T)
-    Public 済み As Boolean
 
     Public Sub New(操作 As Action(Of T))
         Me.操作 = 操作
@@ -91,7 +90,6 @@ Public Class 画面応答(Of T As Form)
         Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
         If f Is Nothing Then Exit Sub
         タイマー.Stop()
-        済み = True
         操作(f)
     End Sub
 
