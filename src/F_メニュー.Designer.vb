@@ -147,7 +147,6 @@ Partial Class F_メニュー
         '
         'Button12
         '
-        Me.Button12.Enabled = False
         Me.Button12.Location = New System.Drawing.Point(12, 164)
         Me.Button12.Name = "Button12"
         Me.Button12.Size = New System.Drawing.Size(200, 32)
@@ -157,7 +156,6 @@ Partial Class F_メニュー
         '
         'Button13
         '
-        Me.Button13.Enabled = False
         Me.Button13.Location = New System.Drawing.Point(230, 50)
         Me.Button13.Name = "Button13"
         Me.Button13.Size = New System.Drawing.Size(200, 32)

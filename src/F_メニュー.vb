@@ -16,4 +16,12 @@ Public Class F_メニュー
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         開く(New F_CSVインポート)
     End Sub
+
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        開く(New F_商品仕入)
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        開く(New M_品目)
+    End Sub
 End Class
