@@ -151,6 +151,7 @@ Public Class F_商品仕入
                 DataGridView2.Rows.RemoveAt(0)
             Next
         End If
+        仕入set.Clear() '表も空にする（Mono ではグリッドの行削除が表に届かない）
         ' No cn.Open here. The adapter opens a closed connection for the fill and closes it again.
         dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE 品目ID = @itemId ORDER BY 仕入日 DESC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
@@ -181,6 +182,7 @@ Public Class F_商品仕入
                 DataGridView3.Rows.RemoveAt(0)
             Next
         End If
+        発注set.Clear()
         dadp = New SQLiteDataAdapter("SELECT * FROM 発注 WHERE 品目ID = @itemId ORDER BY 発注日 ASC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
         ' DataSetに増えた行数を返す
@@ -248,6 +250,7 @@ Public Class F_商品仕入
         cn.Close()
 
         Label3.DataBindings.Clear() '最初にバインディングを解除
+        Label3.Text = "" '空にしてから再バインド（同じIDでも一覧を読み直す）
         ' Binding Label3 again makes its TextChanged reload the purchase and order lists for the
         ' current item.
         Label3.DataBindings.Add(New Binding("Text", BindingSource1, "ID")) '各テキストボックスにバインド
@@ -318,6 +321,7 @@ Public Class F_商品仕入
                         End If
                     Next
                     品目set.Clear()
+                    Label3.Text = "" '空にして読み込み後に発注一覧を読み直す
 
                     cn.Open()
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE 在庫数 NOT IN ('') ORDER BY 品目 ASC", cn)
@@ -422,6 +426,7 @@ Public Class F_商品仕入
                         End If
                     Next
                     品目set.Clear()
+                    Label3.Text = "" '空にして読み込み後に仕入一覧を読み直す
 
                     cn.Open()
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE 在庫数 NOT IN ('') ORDER BY 品目 ASC", cn)
