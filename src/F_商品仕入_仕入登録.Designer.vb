@@ -72,9 +72,10 @@ Partial Class F_商品仕入_仕入登録
         'DateTimePicker1
         '
         Me.DateTimePicker1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateTimePicker1.Location = New System.Drawing.Point(78, 51)
         Me.DateTimePicker1.Name = "DateTimePicker1"
-        Me.DateTimePicker1.Size = New System.Drawing.Size(150, 27)
+        Me.DateTimePicker1.Size = New System.Drawing.Size(125, 27)
         Me.DateTimePicker1.TabIndex = 1
         '
         'Label3
@@ -117,7 +118,6 @@ Partial Class F_商品仕入_仕入登録
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(80, 27)
         Me.NumericUpDown1.TabIndex = 3
-        Me.NumericUpDown1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label6

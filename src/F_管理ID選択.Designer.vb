@@ -75,7 +75,7 @@ Partial Class F_管理ID選択
         Me.DataGridView1.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.Disable
         Me.DataGridView1.ColumnHeadersHeight = 30
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.DataGridView1.Location = New System.Drawing.Point(0, 122)
+        Me.DataGridView1.Location = New System.Drawing.Point(0, 147)
         Me.DataGridView1.MultiSelect = False
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
@@ -91,7 +91,7 @@ Partial Class F_管理ID選択
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label4.Location = New System.Drawing.Point(12, 91)
+        Me.Label4.Location = New System.Drawing.Point(12, 116)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(48, 20)
         Me.Label4.TabIndex = 7
@@ -101,7 +101,7 @@ Partial Class F_管理ID選択
         '
         Me.TextBox2.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.TextBox2.ImeMode = System.Windows.Forms.ImeMode.Hiragana
-        Me.TextBox2.Location = New System.Drawing.Point(62, 89)
+        Me.TextBox2.Location = New System.Drawing.Point(62, 114)
         Me.TextBox2.MaxLength = 50
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(200, 27)
@@ -110,7 +110,7 @@ Partial Class F_管理ID選択
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(1, 67)
+        Me.Label5.Location = New System.Drawing.Point(1, 92)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(444, 18)
         Me.Label5.TabIndex = 9
@@ -119,9 +119,9 @@ Partial Class F_管理ID選択
         'Button1
         '
         Me.Button1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Button1.Location = New System.Drawing.Point(352, 10)
+        Me.Button1.Location = New System.Drawing.Point(352, 8)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(90, 30)
+        Me.Button1.Size = New System.Drawing.Size(90, 38)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "決定"
         Me.Button1.UseVisualStyleBackColor = True
@@ -129,9 +129,9 @@ Partial Class F_管理ID選択
         'Button2
         '
         Me.Button2.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Button2.Location = New System.Drawing.Point(352, 46)
+        Me.Button2.Location = New System.Drawing.Point(352, 50)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(90, 30)
+        Me.Button2.Size = New System.Drawing.Size(90, 38)
         Me.Button2.TabIndex = 3
         Me.Button2.Text = "キャンセル"
         Me.Button2.UseVisualStyleBackColor = True
@@ -161,7 +161,7 @@ Partial Class F_管理ID選択
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label2.Location = New System.Drawing.Point(290, 91)
+        Me.Label2.Location = New System.Drawing.Point(290, 116)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(113, 20)
         Me.Label2.TabIndex = 15
@@ -171,7 +171,7 @@ Partial Class F_管理ID選択
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 18.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(464, 462)
+        Me.ClientSize = New System.Drawing.Size(464, 487)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.TextBox3)
         Me.Controls.Add(Me.Label3)

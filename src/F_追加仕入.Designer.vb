@@ -79,7 +79,7 @@ Partial Class F_追加仕入
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label10.Location = New System.Drawing.Point(270, 18)
+        Me.Label10.Location = New System.Drawing.Point(250, 18)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(42, 20)
         Me.Label10.TabIndex = 13
@@ -183,7 +183,6 @@ Partial Class F_追加仕入
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(80, 27)
         Me.NumericUpDown1.TabIndex = 1
-        Me.NumericUpDown1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label11
