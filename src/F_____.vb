@@ -148,10 +148,9 @@ Public Class F_商品仕入
         ' first so the previous item's purchases do not stay listed.
         If DataGridView2.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows.RemoveAt(0)
+                BindingSource2.RemoveAt(0)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
             Next
         End If
-        仕入set.Clear() '表も空にする（Mono ではグリッドの行削除が表に届かない）
         ' No cn.Open here. The adapter opens a closed connection for the fill and closes it again.
         dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE 品目ID = @itemId ORDER BY 仕入日 DESC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
@@ -179,10 +178,9 @@ Public Class F_商品仕入
 
         If DataGridView3.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView3.Rows.Count - 1
-                DataGridView3.Rows.RemoveAt(0)
+                BindingSource3.RemoveAt(0)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
             Next
         End If
-        発注set.Clear()
         dadp = New SQLiteDataAdapter("SELECT * FROM 発注 WHERE 品目ID = @itemId ORDER BY 発注日 ASC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
         ' DataSetに増えた行数を返す
@@ -317,11 +315,10 @@ Public Class F_商品仕入
                     ' Drops the processed order from the grid without refilling the order table.
                     For Each row In DataGridView3.SelectedRows
                         If Not row.IsNewRow Then
-                            DataGridView3.Rows.Remove(row)
+                            BindingSource3.RemoveAt(row.Index)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                         End If
                     Next
                     品目set.Clear()
-                    Label3.Text = "" '空にして読み込み後に発注一覧を読み直す
 
                     cn.Open()
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE 在庫数 NOT IN ('') ORDER BY 品目 ASC", cn)
@@ -422,7 +419,7 @@ Public Class F_商品仕入
 
                     For Each row In DataGridView3.SelectedRows
                         If Not row.IsNewRow Then
-                            DataGridView3.Rows.Remove(row)
+                            BindingSource3.RemoveAt(row.Index)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                         End If
                     Next
                     品目set.Clear()

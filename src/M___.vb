@@ -175,7 +175,8 @@ Public Class M_品目
                 ' MultiSelect is off, so at most the one selected row is removed from the grid.
                 For Each row In DataGridView1.SelectedRows
                     If Not row.IsNewRow Then
-                        DataGridView1.Rows.Remove(row)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        BindingSource1.RemoveAt(row.Index)
                     End If
                 Next
 

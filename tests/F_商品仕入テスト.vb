@@ -90,6 +90,19 @@ Public Class F_商品仕入テスト
     End Sub
 
     <Fact>
+    Public Sub 品目を選び替えるとその品目の仕入と発注だけを一覧する()
+        Dim f = 商品仕入を開く("5", 0, "INSERT INTO 品目(管理ID,品目,単価,在庫数) VALUES('A02','湯呑',800,'7');" &
+            "INSERT INTO 仕入(品目ID,仕入日,仕入額,数量,残数) VALUES(1,'2026/12/01',300,5,5),(3,'2026/12/02',200,7,7),(3,'2026/12/03',200,2,2);" &
+            "INSERT INTO 発注(品目ID,発注日,仕入額,数量) VALUES(1,'2026/12/04',300,4)")
+        For Each 行 In {1, 0, 1}   '0 湯呑、1 茶碗
+            f.DataGridView1.CurrentCell = f.DataGridView1(1, 行)
+            Dim 一覧 = f.DataGridView2.RowCount & "|" & f.DataGridView3.RowCount & "|" & f.Label19.Text
+            Assert.Equal(If(行 = 1, "1|1|5", "2|0|2"), 一覧)
+        Next
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub 破棄で在庫数と残数が減り_残数を超える数は断る()
         Dim f = 商品仕入を開く("8", 0, "INSERT INTO 仕入(品目ID,仕入日,仕入額,数量,残数,仕入先) VALUES(1,'2026/12/01',300,5,5,'問屋')")
         Assert.Equal("5", f.ToolStripTextBox2.Text)
