@@ -271,7 +271,8 @@ Public Class F_請求
     Private Sub Label3_TextChanged(sender As Object, e As EventArgs) Handles Label3.TextChanged
         If DataGridView2.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                Call DataGridView2.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                Call BindingSource2.RemoveAt(0)
             Next
         End If
 
@@ -593,7 +594,8 @@ Public Class F_請求
 
                 ' MultiSelect is off, so this removes at most the one selected row.
                 For Each row In DataGridView1.SelectedRows
-                    If Not row.IsNewRow Then DataGridView1.Rows.Remove(row)
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                    If Not row.IsNewRow Then BindingSource1.RemoveAt(row.Index)
                 Next
 
                 Dim result3 As DialogResult = MessageBox.Show("領収フォームへ移動しました。", "領収フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)

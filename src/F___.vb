@@ -272,7 +272,8 @@ Public Class F_領収
     Private Sub Label3_TextChanged(sender As Object, e As EventArgs) Handles Label3.TextChanged
         If DataGridView2.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                BindingSource2.RemoveAt(0)
             Next
         End If
 
@@ -441,7 +442,7 @@ Public Class F_領収
     ''' <summary>
     ''' 納品書作成フォームへ
     ''' </summary>
-    Private Sub 納品書作成ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 納品書作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 納品書作成ToolStripMenuItem.Click
         If Label3.Text = "受注ID" OrElse DataGridView1.RowCount = 0 Then
             MessageBox.Show("請求情報が選択されていません。", "納品書作成", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub

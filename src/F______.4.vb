@@ -417,7 +417,8 @@ Public Class F_仮受注登録
         ' t_受注明細 table.
         If DataGridView1.Rows.Count > 0 Then
             For iRow As Integer = 0 To DataGridView1.Rows.Count - 1
-                DataGridView1.Rows.RemoveAt(0)
+                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                BindingSource2.RemoveAt(0)
             Next
         End If
 
@@ -752,7 +753,8 @@ Public Class F_仮受注登録
 
                 For Each row As DataGridViewRow In DataGridView1.SelectedRows
                     If row.IsNewRow = False Then
-                        DataGridView1.Rows.Remove(row)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        BindingSource2.RemoveAt(row.Index)
                     End If
                 Next
 
@@ -835,9 +837,9 @@ Public Class F_仮受注登録
             If TextBox10.Text = "0" Or TextBox10.Text = "" Then
                 Return
             End If
-            ' Checked means the brokerage already includes tax. With tax 10, 1100 becomes 1100 -
-            ' 1100/11 = 1000.
-            tax = TextBox10.Text / (1 + tax)
+            ' Checked means the brokerage already includes tax, whose part is x·tax/(100+tax).
+            ' With tax 10, 1100 becomes 1100 - 100 = 1000; with 8, 1080 becomes 1000.
+            tax = TextBox10.Text * tax / (100 + tax)
             TextBox10.Text = TextBox10.Text - tax
 
         ElseIf CheckBox2.Checked = False Then

@@ -13,7 +13,7 @@ Public Class F_商品仕入テスト
         Dim f = 商品仕入を開く("5", 1)
         Assert.Equal(1, f.DataGridView1.RowCount)
         f.発注登録ToolStripMenuItem.PerformClick()
-        Dim h = 子フォーム(Of F_商品仕入_発注登録)()
+        Dim h = 開いている(Of F_商品仕入_発注登録)()
         Assert.Equal("茶碗（発注数：1）", h.Label7.Text)
         h.TextBox1.Text = "300"
         h.NumericUpDown1.Value = 4
@@ -59,7 +59,7 @@ Public Class F_商品仕入テスト
     Public Sub 仕入登録し_追加仕入で補充する()
         Dim f = 商品仕入を開く("5", 0)
         f.仕入ウインドウを開くToolStripMenuItem.PerformClick()
-        Dim s = 子フォーム(Of F_商品仕入_仕入登録)()
+        Dim s = 開いている(Of F_商品仕入_仕入登録)()
         Assert.Equal("茶碗（在庫数：5）", s.Label7.Text)
         s.DateTimePicker1.Value = New Date(2026, 12, 1)
         s.TextBox1.Text = "300"
@@ -74,7 +74,7 @@ Public Class F_商品仕入テスト
         Assert.Equal(1, f.DataGridView2.RowCount)
 
         f.仕入追加ToolStripMenuItem.PerformClick()
-        Dim a = 子フォーム(Of F_追加仕入)()
+        Dim a = 開いている(Of F_追加仕入)()
         Assert.Equal("10|10|15|300", a.Label9.Text & "|" & a.Label6.Text & "|" & a.Label12.Text & "|" & a.Label10.Text)
         a.NumericUpDown1.Value = 3
         a.TextBox3.Text = "280"

@@ -6,7 +6,7 @@ Public Class M_品目テスト
         Dim f = 開く(Of M_品目)()
         For Each 管理しない In {False, True}
             f.新規登録ToolStripMenuItem.PerformClick()
-            Dim n = 子フォーム(Of M_品目_新規登録)()
+            Dim n = 開いている(Of M_品目_新規登録)()
             Assert.False(f.Enabled)
             n.TextBox1.Text = "A01"
             n.TextBox2.Text = If(管理しない, "送料", "茶碗")
@@ -32,7 +32,7 @@ Public Class M_品目テスト
         For Each 行 In {0, 1}
             f.DataGridView1.CurrentCell = f.DataGridView1(1, 行)
             f.編集ToolStripMenuItem.PerformClick()
-            Dim e = 子フォーム(Of M_品目_編集)()
+            Dim e = 開いている(Of M_品目_編集)()
             Assert.Equal(If(行 = 0, "5", ""), e.TextBox4.Text)
             e.TextBox2.Text &= "改"
             e.TextBox3.Text = "1500"
@@ -86,7 +86,7 @@ Public Class M_品目テスト
                         New KeyValuePair(Of Form, TextBox)(新規, 新規.TextBox1),
                         New KeyValuePair(Of Form, TextBox)(仕入, 仕入.TextBox3)}
             ダブルクリック(先.Value)
-            Dim p = 子フォーム(Of F_管理ID選択)()
+            Dim p = 開いている(Of F_管理ID選択)()
             Assert.Same(先.Key, p.Owner)
             Assert.False(先.Key.Enabled)
             p.TextBox2.Text = "雑"
