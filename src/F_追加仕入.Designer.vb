@@ -168,11 +168,11 @@ Partial Class F_追加仕入
         '
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Label13.Location = New System.Drawing.Point(0, 122)
+        Me.Label13.Location = New System.Drawing.Point(6, 122)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(84, 20)
         Me.Label13.TabIndex = 22
-        Me.Label13.Text = "*追加数量："
+        Me.Label13.Text = "*追加数："
         '
         'NumericUpDown1
         '
