@@ -148,7 +148,7 @@ Public Class F_商品仕入
         ' first so the previous item's purchases do not stay listed.
         If DataGridView2.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                DataGridView2.Rows.RemoveAt(0)
+                BindingSource2.RemoveAt(0)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
             Next
         End If
         ' No cn.Open here. The adapter opens a closed connection for the fill and closes it again.
@@ -178,7 +178,7 @@ Public Class F_商品仕入
 
         If DataGridView3.Rows.Count > 0 Then
             For i As Integer = 0 To DataGridView3.Rows.Count - 1
-                DataGridView3.Rows.RemoveAt(0)
+                BindingSource3.RemoveAt(0)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
             Next
         End If
         dadp = New SQLiteDataAdapter("SELECT * FROM 発注 WHERE 品目ID = @itemId ORDER BY 発注日 ASC", cn)
@@ -248,6 +248,7 @@ Public Class F_商品仕入
         cn.Close()
 
         Label3.DataBindings.Clear() '最初にバインディングを解除
+        Label3.Text = "" '空にしてから再バインド（同じIDでも一覧を読み直す）
         ' Binding Label3 again makes its TextChanged reload the purchase and order lists for the
         ' current item.
         Label3.DataBindings.Add(New Binding("Text", BindingSource1, "ID")) '各テキストボックスにバインド
@@ -314,7 +315,7 @@ Public Class F_商品仕入
                     ' Drops the processed order from the grid without refilling the order table.
                     For Each row In DataGridView3.SelectedRows
                         If Not row.IsNewRow Then
-                            DataGridView3.Rows.Remove(row)
+                            BindingSource3.RemoveAt(row.Index)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                         End If
                     Next
                     品目set.Clear()
@@ -418,10 +419,11 @@ Public Class F_商品仕入
 
                     For Each row In DataGridView3.SelectedRows
                         If Not row.IsNewRow Then
-                            DataGridView3.Rows.Remove(row)
+                            BindingSource3.RemoveAt(row.Index)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                         End If
                     Next
                     品目set.Clear()
+                    Label3.Text = "" '空にして読み込み後に仕入一覧を読み直す
 
                     cn.Open()
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE 在庫数 NOT IN ('') ORDER BY 品目 ASC", cn)
