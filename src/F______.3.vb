@@ -162,15 +162,7 @@ Partial Public Class F_請求書作成
                 PrintControl1.SetText("振込先", TextBox3.Text)
                 PrintControl1.SetText("備考", TextBox4.Text)
                 '合計は明細から計算し直す
-                Dim total As Long = 0
-                Dim tax As Long = 0
-                For Each row As DataGridViewRow In DataGridView1.Rows
-                    total += 数値(row.Cells("小計金額").Value)
-                    tax += 数値(row.Cells("消費税額").Value)
-                Next
-                PrintControl1.SetText("小計", Format(total, "¥#,0"))
-                PrintControl1.SetText("消費税", Format(tax, "¥#,0"))
-                PrintControl1.SetText("合計", Format(total + tax, "¥#,0"))
+                合計を入れる(PrintControl1, DataGridView1)
                 先頭 = 0
                 行数 = 10
             Else
@@ -180,15 +172,7 @@ Partial Public Class F_請求書作成
                 行数 = 20
             End If
             PrintControl1.SetText("page", ipagenum & "/" & pagenum) 'ページ数
-            '列 0 品目, 1 単価, 2 数量, 3 小計金額, 4 消費税額
-            For i As Integer = 1 To Math.Min(DataGridView1.RowCount - 先頭, 行数)
-                Dim r As Integer = 先頭 + i - 1
-                PrintControl1.SetTableCellText("Table1", "i" & i, DataGridView1.Item(0, r).Value)
-                PrintControl1.SetTableCellText("Table1", "p" & i, 金額(DataGridView1.Item(1, r).Value, "#,0.##"))
-                PrintControl1.SetTableCellText("Table1", "q" & i, DataGridView1.Item(2, r).Value)
-                PrintControl1.SetTableCellText("Table1", "a" & i, 金額(DataGridView1.Item(3, r).Value, "#,0"))
-                PrintControl1.SetTableCellText("Table1", "t" & i, 金額(DataGridView1.Item(4, r).Value, "#,0"))
-            Next
+            明細を入れる(PrintControl1, DataGridView1, 先頭, 行数)
             '31 行目からは載らない (2 ページまで)
             If ipagenum = 1 AndAlso DataGridView1.RowCount > 10 Then
                 e.HasMorePages = True
@@ -201,15 +185,4 @@ Partial Public Class F_請求書作成
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-
-    '空欄 (DBNull) は 0
-    Private Function 数値(v As Object) As Long
-        If IsDBNull(v) Then Return 0
-        Return CLng(v)
-    End Function
-
-    Private Function 金額(v As Object, 書式 As String) As String
-        If IsDBNull(v) Then Return ""
-        Return Format(v, 書式)
-    End Function
 End Class

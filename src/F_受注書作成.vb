@@ -5,7 +5,6 @@ Imports Microsoft.Win32.Registry
 Partial Public Class F_受注書作成
 
     Dim cn As New SQLiteConnection("Data Source = data.db")
-    Dim dadp As SQLiteDataAdapter
     Dim 受注明細set As New DataSet("t_受注明細")
     Dim ipagenum As Integer
 
@@ -15,22 +14,8 @@ Partial Public Class F_受注書作成
 
         '明細を品目・単価ごとにまとめる（Label1 = 受注ID）
         cn.Open()
-        dadp = New SQLiteDataAdapter("SELECT 品目, 単価, SUM(数量) AS 数量, SUM(小計金額) AS 小計金額, SUM(消費税額) AS 消費税額 FROM 受注明細 WHERE 受注ID = @orderId GROUP BY 品目, 単価 ORDER BY ID ASC", cn)
-        dadp.SelectCommand.Parameters.AddWithValue("@orderId", Label1.Text)
-        dadp.Fill(受注明細set, "t_受注明細")
-        DataGridView1.DataSource = 受注明細set.Tables("t_受注明細")
+        明細を表示(cn, Label1.Text, 受注明細set, DataGridView1)
         cn.Close()
-
-        '0 品目, 1 単価, 2 数量, 3 小計金額, 4 消費税額
-        DataGridView1.Columns(0).Width = 400
-        DataGridView1.Columns(1).Width = 80
-        DataGridView1.Columns(2).Width = 40
-        DataGridView1.Columns(3).Width = 80
-        DataGridView1.Columns(4).Width = 80
-        For Each column As DataGridViewColumn In DataGridView1.Columns
-            column.SortMode = DataGridViewColumnSortMode.NotSortable
-        Next
-        DataGridView1.ClearSelection()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -72,16 +57,7 @@ Partial Public Class F_受注書作成
                 PrintControl1.SetTableCellText("Table5", "住所", cadd)
                 PrintControl1.SetText("備考", TextBox3.Text)
                 '合計は明細から計算し直す
-                Dim total As Long = 0
-                Dim tax As Long = 0
-                For Each row As DataGridViewRow In DataGridView1.Rows
-                    total += 数値(row.Cells("小計金額").Value)
-                    tax += 数値(row.Cells("消費税額").Value)
-                Next
-                PrintControl1.SetText("受注金額", Format(total + tax, "¥#,0") & "-")
-                PrintControl1.SetText("小計", Format(total, "¥#,0"))
-                PrintControl1.SetText("消費税", Format(tax, "¥#,0"))
-                PrintControl1.SetText("合計", Format(total + tax, "¥#,0"))
+                PrintControl1.SetText("受注金額", Format(合計を入れる(PrintControl1, DataGridView1), "¥#,0") & "-")
                 先頭 = 0
                 行数 = 10
             Else
@@ -91,15 +67,7 @@ Partial Public Class F_受注書作成
                 行数 = 20
             End If
             PrintControl1.SetText("page", ipagenum & "/" & pagenum) 'ページ数
-            '列 0 品目, 1 単価, 2 数量, 3 小計金額, 4 消費税額
-            For i As Integer = 1 To Math.Min(DataGridView1.RowCount - 先頭, 行数)
-                Dim r As Integer = 先頭 + i - 1
-                PrintControl1.SetTableCellText("Table1", "i" & i, DataGridView1.Item(0, r).Value)
-                PrintControl1.SetTableCellText("Table1", "p" & i, 金額(DataGridView1.Item(1, r).Value, "#,0.##"))
-                PrintControl1.SetTableCellText("Table1", "q" & i, DataGridView1.Item(2, r).Value)
-                PrintControl1.SetTableCellText("Table1", "a" & i, 金額(DataGridView1.Item(3, r).Value, "#,0"))
-                PrintControl1.SetTableCellText("Table1", "t" & i, 金額(DataGridView1.Item(4, r).Value, "#,0"))
-            Next
+            明細を入れる(PrintControl1, DataGridView1, 先頭, 行数)
             '31 行目からは載らない (2 ページまで)
             If ipagenum = 1 AndAlso DataGridView1.RowCount > 10 Then
                 e.HasMorePages = True
@@ -112,15 +80,4 @@ Partial Public Class F_受注書作成
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-
-    '空欄 (DBNull) は 0
-    Private Function 数値(v As Object) As Long
-        If IsDBNull(v) Then Return 0
-        Return CLng(v)
-    End Function
-
-    Private Function 金額(v As Object, 書式 As String) As String
-        If IsDBNull(v) Then Return ""
-        Return Format(v, 書式)
-    End Function
 End Class
