@@ -53,9 +53,12 @@ Public Class D_仕入
                     'DataGridView上の選択行を削除
                     For Each row As DataGridViewRow In DataGridView1.SelectedRows
                         If Not row.IsNewRow Then
-                            DataGridView1.Rows.Remove(row)
+                            'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                            BindingSource1.RemoveAt(row.Index)
                         End If
                     Next
+                    '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                    If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
 
                     MessageBox.Show("仕入情報を削除しました。", "仕入情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

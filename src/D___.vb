@@ -49,8 +49,11 @@ Public Class D_請求
                     For Each row As DataGridViewRow In DataGridView1.SelectedRows
                         ' MultiSelect is off, so at most the one deleted row leaves the grid,
                         ' without reloading from the database.
-                        If Not (row.IsNewRow) Then DataGridView1.Rows.Remove(row)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        If Not (row.IsNewRow) Then BindingSource1.RemoveAt(row.Index)
                     Next
+                    '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                    If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
                     MessageBox.Show("請求情報を削除しました。", "請求情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     cn.Close()

@@ -130,7 +130,7 @@ Public Class F_請求
         If TextBox2.TextLength = 0 And TextBox3.TextLength = 0 And TextBox1.TextLength = 0 Then
         Else
 
-            ' The designer text is not an ID. Clearing it makes the 取引先ID term read LIKE '%%' when
+            ' The designer text is not an ID. Clearing it makes the 取引先ID term match every row when
             ' no customer has been set.
             If Label6.Text = "取引先ID" Then
                 Label6.Text = ""
@@ -145,10 +145,10 @@ Public Class F_請求
             With CType(BindingSource1.DataSource, DataTable).DefaultView
 
                 .RowFilter = ""
-                ' With TextBox3 = "12" and the other boxes empty, this reads 取引先ID LIKE '%%' And
+                ' With TextBox3 = "12" and the other boxes empty, this reads ('' = '' Or 取引先ID = '') And
                 ' 受注ID LIKE '%12%' And 請求書番号 LIKE '%%' and 宛名 LIKE '%%'. The filter works on rows
                 ' already loaded and runs no query.
-                .RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' and 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' and 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
 
                 ' Label7, the 検索結果 divider, doubles as the flag that a search is active, and the
                 ' no-result checks here, in ComboBox1_TextChanged and in f_closed read it.
@@ -259,7 +259,7 @@ Public Class F_請求
 
                 .RowFilter = ""
                 ' TextBox2 was just cleared, so this filter leaves out the 宛名 term.
-                .RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%'", Label6.Text, TextBox3.Text, TextBox1.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%'", Label6.Text, TextBox3.Text, TextBox1.Text)
 
                 Label7.Visible = False
 
@@ -597,6 +597,8 @@ Public Class F_請求
                     'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                     If Not row.IsNewRow Then BindingSource1.RemoveAt(row.Index)
                 Next
+                '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれ、空になってもラベルが残る）
+                If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index Else Label3.Text = ""
 
                 Dim result3 As DialogResult = MessageBox.Show("領収フォームへ移動しました。", "領収フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception

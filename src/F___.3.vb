@@ -137,7 +137,7 @@ Public Class F_受注
                 Exit Sub
             End If
 
-            ' The designer text is a placeholder; an empty value makes '%%' match any 取引先ID.
+            ' The designer text is a placeholder; an empty value lets the first term match any 取引先ID.
             If Label6.Text = "取引先ID" Then
                 Label6.Text = ""
             End If
@@ -147,7 +147,7 @@ Public Class F_受注
             With CType(BindingSource1.DataSource, DataTable).DefaultView
                 .RowFilter = ""
                 ' An empty box becomes '%%', which puts no limit on that column.
-                .RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text)
             End With
             If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
                 Label7.Visible = True
@@ -202,6 +202,7 @@ Public Class F_受注
         ' Adding a second binding for the same property throws, so the old bindings are removed
         ' before rebinding.
         Label3.DataBindings.Clear()
+        Label3.Text = "" '空にしてから再バインド（同じ受注IDでも明細を読み直す）
         Label9.DataBindings.Clear()
         Label10.DataBindings.Clear()
         Label11.DataBindings.Clear()
@@ -236,7 +237,7 @@ Public Class F_受注
             Me.TextBox2.BackColor = Color.FromArgb(255, 255, 192)
             With CType(BindingSource1.DataSource, DataTable).DefaultView
                 .RowFilter = ""
-                .RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%'", Label6.Text, TextBox3.Text, Label2.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%'", Label6.Text, TextBox3.Text, Label2.Text)
             End With
             Label7.Visible = False
         End If
@@ -363,6 +364,8 @@ Public Class F_受注
                         BindingSource1.RemoveAt(r.Index)
                     End If
                 Next
+                '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれ、空になってもラベルが残る）
+                If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index Else Label3.Text = ""
                 '完了
                 MessageBox.Show("請求フォームへ移動しました。", "請求フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception

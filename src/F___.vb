@@ -126,7 +126,7 @@ Public Class F_領収
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
-            ' The placeholder text is cleared so that an unset 取引先ID becomes '%%' in the filter.
+            ' The placeholder text is cleared so that an unset 取引先ID puts no limit on the filter.
             If Label6.Text = "取引先ID" Then
                 Label6.Text = ""
             End If
@@ -142,9 +142,9 @@ Public Class F_領収
             dv = DirectCast(BindingSource1.DataSource, DataTable).DefaultView
             dv.RowFilter = ""
 
-            ' Every field is matched with LIKE '%x%', so an empty field gives '%%' and does not
-            ' narrow the result.
-            dv.RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+            ' The picked 取引先ID is matched exactly and the other fields with LIKE '%x%', so an empty
+            ' field does not narrow the result.
+            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
 
             If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
                 ' Label7 visible marks an active search; the no-result messages below show only
@@ -259,7 +259,7 @@ Public Class F_領収
             dv = DirectCast(BindingSource1.DataSource, DataTable).DefaultView
             dv.RowFilter = ""
 
-            dv.RowFilter = String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
 
             ' Hiding Label7 marks that no search is active.
             Label7.Visible = False

@@ -174,7 +174,7 @@ Public Class F_仮受注
             ' Only the company name needs its single quotes doubled for the filter literal.
             ' TextBox3 accepts digits only, and Label2 holds only digits and '/'.
             dv.RowFilter =
-                String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text.Replace("'", "''"))
+                String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text.Replace("'", "''"))
 
             If TextBox2.TextLength <> 0 Or TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0 Then
                 Label7.Visible = True
@@ -240,6 +240,7 @@ Public Class F_仮受注
         'v004注意事項参照
 
         Label3.DataBindings.Clear()
+        Label3.Text = "" '空にしてから再バインド（同じ受注IDでも明細を読み直す）
         Label9.DataBindings.Clear()
         Label10.DataBindings.Clear()
         Label11.DataBindings.Clear()
@@ -280,9 +281,9 @@ Public Class F_仮受注
 
             'Default状態にしてから検索（フィルタリング）状態にする
             dv.RowFilter = ""
-            ' With every box empty, each LIKE '%%' term matches all rows.
+            ' With every box empty, each term matches all rows.
             dv.RowFilter =
-                String.Format("取引先ID LIKE '%{0}%' And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%'", Label6.Text,
+                String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%'", Label6.Text,
                               TextBox3.Text, Label2.Text)
             Label7.Visible = False
         End If
@@ -542,6 +543,8 @@ Public Class F_仮受注
                     BindingSource1.RemoveAt(row.Index)
                 End If
             Next
+            '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれ、空になってもラベルが残る）
+            If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index Else Label3.Text = ""
 
             MessageBox.Show("受注フォームへ移動しました。", "受注フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End If

@@ -318,6 +318,7 @@ Public Class F_商品仕入
                             BindingSource3.RemoveAt(row.Index)  'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                         End If
                     Next
+                    If DataGridView3.CurrentRow IsNot Nothing Then BindingSource3.Position = DataGridView3.CurrentRow.Index  '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
                     品目set.Clear()
 
                     cn.Open()

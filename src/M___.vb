@@ -179,6 +179,8 @@ Public Class M_品目
                         BindingSource1.RemoveAt(row.Index)
                     End If
                 Next
+                '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
 
                 '完了メッセージ
                 MessageBox.Show("品目情報を削除しました。", "品目情報削除",

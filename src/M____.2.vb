@@ -144,9 +144,12 @@ Public Class M_受注元
                     ' Removing the grid row after the database delete keeps the display in step
                     ' without reloading the table.
                     For Each row As DataGridViewRow In DataGridView1.SelectedRows
-                        If (Not row.IsNewRow) Then DataGridView1.Rows.Remove(row)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        If (Not row.IsNewRow) Then BindingSource1.RemoveAt(row.Index)
 
                     Next
+                    '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                    If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
                     MessageBox.Show("受注元情報を削除しました。", "受注元情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     cn.Close()

@@ -193,9 +193,12 @@ Public Class M_仕入先
                         '行(Row)削除
                         For Each r As DataGridViewRow In DataGridView1.SelectedRows
                             If r.IsNewRow = False Then   '新規追加する行ではない場合'
-                                DataGridView1.Rows.Remove(r)
+                                'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                                BindingSource1.RemoveAt(r.Index)
                             End If
                         Next
+                        '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                        If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
                         MessageBox.Show("仕入先情報を削除しました。", "仕入先情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 

@@ -146,9 +146,12 @@ Public Class M_取引先
                 Dim dg As System.Windows.Forms.DataGridViewRow
                 For Each dg In DataGridView1.SelectedRows
                     If Not dg.IsNewRow Then
-                        DataGridView1.Rows.Remove(dg)
+                        'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
+                        BindingSource1.RemoveAt(dg.Index)
                     End If
                 Next
+                '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
                 MessageBox.Show("取引先情報を削除しました。", "取引先情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 cn.Close()

@@ -182,9 +182,12 @@ Public Class M_管理番号
                 cn.Close()
 
                 For Each oRow As DataGridViewRow In DataGridView1.SelectedRows()
+                    'データ側から消す（Mono ではグリッドの行を消してもデータに残る）
                     If Not oRow.IsNewRow Then _
-                            DataGridView1.Rows.Remove(oRow)
+                            BindingSource1.RemoveAt(oRow.Index)
                 Next
+                '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれる）
+                If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index
 
                 MessageBox.Show("管理番号情報を削除しました。", "管理番号情報削除", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -1,7 +1,7 @@
 Public Class F_仮受注テスト
 
     <Fact>
-    Public Sub 見積を登録し_上記の日付で受注にする()
+    Public Sub 見積を登録し_明細を一つ取り消し_上記の日付で受注にする()
         受注マスター()
         Dim 一覧 = 開く(Of F_仮受注)()
         一覧.新規受注登録ToolStripMenuItem.PerformClick()
@@ -23,12 +23,25 @@ Public Class F_仮受注テスト
         Assert.Equal("4000/320/432/0/1", SQL値("SELECT 合計金額 || '/' || 合計消費税 || '/' || 合計仲介金 || '/' || 見積flg || '/' || count(*) FROM 受注"))
         Assert.Equal(1, 一覧.DataGridView1.RowCount)
 
+        Using m As New メッセージ応答()
+            Using p As New 画面応答(Of F_受注キャンセル)(Sub(x)
+                                                          行を選ぶ(x.DataGridView1, 1)
+                                                          x.キャンセルToolStripMenuItem.PerformClick()
+                                                          x.Close()
+                                                      End Sub)
+                一覧.仮受注削除ToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal("キャンセル|明細をキャンセルしました。", m.表示.Last())
+        End Using
+        '読み直した一覧の明細は残った行だけ
+        Assert.Equal("3", 列の値(一覧.DataGridView2, "数量"))
+
         一覧.ToolStripTextBox1.Text = "20261201"
         Using m As New メッセージ応答()
             一覧.ToolStripMenuItem1.PerformClick()
         End Using
-        Assert.Equal("2026/12/01/1/1,1", SQL値("SELECT 受注日 || '/' || 見積flg || '/' || (SELECT group_concat(見積flg) FROM 受注明細) FROM 受注"))
-        Assert.Equal(0, 一覧.DataGridView1.RowCount)
+        Assert.Equal("2026/12/01/1/1", SQL値("SELECT 受注日 || '/' || 見積flg || '/' || (SELECT group_concat(見積flg) FROM 受注明細) FROM 受注"))
+        Assert.Equal("0/0", 一覧.DataGridView1.RowCount & "/" & 一覧.DataGridView2.RowCount)
         一覧.Close()
     End Sub
 End Class

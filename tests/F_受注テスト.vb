@@ -46,22 +46,23 @@ Public Class F_受注テスト
     Public Sub 請求フォームへ移動で請求を作る()
         新しいデータベース()
         'CSV から取り込んだ受注は 受注ID が ID と違う
-        SQL値("INSERT INTO 受注(ID,受注ID,取引先ID,取引先,受注日,ステータス,見積flg) VALUES(1,'A100','2','佐藤','2026/01/05','A店',1),(2,'2','1','山田','2026/01/06','B店',1)")
-        SQL値("INSERT INTO 受注明細(受注ID,小計金額,消費税額) VALUES('A100',1000,80),('A100',2000,160),('2',500,40)")
+        SQL値("INSERT INTO 受注(ID,受注ID,取引先ID,取引先,受注日,ステータス,見積flg) VALUES(1,'A100','2','佐藤','2026/01/05','A店',1),(2,'2','1','山田','2026/01/06','B店',1),(3,'3','3','鈴木','2026/01/07','C店',1)")
+        SQL値("INSERT INTO 受注明細(受注ID,小計金額,消費税額) VALUES('A100',1000,80),('A100',2000,160),('2',500,40),('3',300,30)")
         Dim f = 開く(Of F_受注)()
         行を選ぶ(f.DataGridView1, 1)
         行を選ぶ(f.DataGridView1, 0)
         Using m As New メッセージ応答()
             f.請求フォームへ追加ToolStripMenuItem.PerformClick()
-            '移動した行は一覧から消え、残った行を続けて移動できる
-            Assert.Equal("21", f.DataGridView1.Rows(0).Cells("受注ID").Value & f.DataGridView1.RowCount)
+            '移動した行は一覧から消え、選ばれている次の行とラベル・明細が合い、続けて移動できる
+            Assert.Equal("2,3/2/2/2", 列の値(f.DataGridView1, "受注ID") & "/" & f.DataGridView1.CurrentRow.Cells("受注ID").Value & "/" & f.Label3.Text & "/" & 列の値(f.DataGridView2, "受注ID"))
             f.請求フォームへ追加ToolStripMenuItem.PerformClick()
             Assert.Equal("請求フォームへ移動|請求フォームへ移動しました。", m.表示.Last())
+            f.請求フォームへ追加ToolStripMenuItem.PerformClick()
         End Using
         Dim 年 As String = Today.ToString("yy")
-        Assert.Equal("A100/佐藤/3240/" & 年 & "A1002/A店/未収;2/山田/540/" & 年 & "21/B店/未収", SQL値("SELECT group_concat(受注ID || '/' || 宛名 || '/' || 請求金額 || '/' || 請求書番号 || '/' || ステータス || '/' || 状況, ';') FROM 請求"))
-        Assert.Equal("未納,未納", SQL値("SELECT group_concat(納品日) FROM 受注"))
-        Assert.Equal(0, f.DataGridView1.RowCount)
+        Assert.Equal("A100/佐藤/3240/" & 年 & "A1002/A店/未収;2/山田/540/" & 年 & "21/B店/未収;3/鈴木/330/" & 年 & "33/C店/未収", SQL値("SELECT group_concat(受注ID || '/' || 宛名 || '/' || 請求金額 || '/' || 請求書番号 || '/' || ステータス || '/' || 状況, ';') FROM 請求"))
+        Assert.Equal("未納,未納,未納", SQL値("SELECT group_concat(納品日) FROM 受注"))
+        Assert.Equal("0/0", f.DataGridView1.RowCount & "/" & f.DataGridView2.RowCount)
         f.Close()
     End Sub
 
@@ -84,6 +85,8 @@ Public Class F_受注テスト
             Assert.Equal("キャンセル|明細をキャンセルしました。", m.表示.Last())
             Assert.Equal("5/5;11/11", SQL値("SELECT group_concat(在庫数 || '/' || 残数, ';') FROM 品目 JOIN 仕入 ON 仕入.品目ID = 品目.ID"))
             Assert.Equal("3000/部品,部品", SQL値("SELECT 合計金額 || '/' || (SELECT group_concat(品目) FROM 受注明細) FROM 受注"))
+            '一覧を読み直した受注の明細も取り消した行が消えている
+            Assert.Equal("部品,部品", 列の値(f.DataGridView2, "品目"))
 
             Using p As New 画面応答(Of F_受注キャンセル)(Sub(x) x.Button1.PerformClick())
                 f.受注キャンセルToolStripMenuItem.PerformClick()
@@ -92,6 +95,7 @@ Public Class F_受注テスト
         End Using
         Assert.Equal("8/8;11/11", SQL値("SELECT group_concat(在庫数 || '/' || 残数, ';') FROM 品目 JOIN 仕入 ON 仕入.品目ID = 品目.ID"))
         Assert.Equal(0L, SQL値("SELECT (SELECT count(*) FROM 受注) + (SELECT count(*) FROM 受注明細)"))
+        Assert.Equal("0/0", f.DataGridView1.RowCount & "/" & f.DataGridView2.RowCount)
         Assert.True(f.Enabled)
         f.Close()
     End Sub

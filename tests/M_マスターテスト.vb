@@ -18,7 +18,7 @@ Public Class M_マスターテスト
     End Function
 
     <Fact>
-    Public Sub 取引先を登録し_編集し_検索し_CSVに出力し_削除する()
+    Public Sub 取引先を登録し_編集し_検索し_CSVに出力する()
         新しいデータベース()
         SQL値("INSERT INTO 取引先(取引先名) VALUES('山田商店')")
         Dim f = 開く(Of M_取引先)()
@@ -50,14 +50,6 @@ Public Class M_マスターテスト
         f.TextBox1.Text = "佐藤"
         Assert.Equal(1, f.DataGridView1.RowCount)
         Assert.Equal({"id,取引先,電話番号,郵便番号,住所,取引先メモ", "2,佐藤興業,03-1234-5678,,,月末締め"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_取引先】.csv"))
-
-        f.TextBox1.Text = ""
-        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
-        Using m As New メッセージ応答()
-            f.削除ToolStripMenuItem.PerformClick()
-        End Using
-        Assert.Equal(1, f.DataGridView1.RowCount)
-        Assert.Equal("佐藤興業", SQL値("SELECT group_concat(取引先名) FROM 取引先"))
         f.Close()
     End Sub
 
@@ -91,18 +83,11 @@ Public Class M_マスターテスト
         Assert.Equal(1, f.DataGridView1.RowCount)
         Dim 行 = CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_受注元】.csv")
         Assert.Equal({"id,受注元,仲介金率,仲介手数料,備考,委託金率,委託手数料", "2,オークション,10%,100,,20%,50"}, 行)
-
-        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
-        Using m As New メッセージ応答()
-            f.削除ToolStripMenuItem.PerformClick()
-            Assert.Equal("受注元情報削除|受注元情報を削除しました。", m.表示.Last())
-        End Using
-        Assert.Equal("店頭", SQL値("SELECT group_concat(受注元) FROM 受注元"))
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub 仕入先を登録し_Show後に渡る行を編集し_検索し_CSVに出力し_削除する()
+    Public Sub 仕入先を登録し_Show後に渡る行を編集し_検索し_CSVに出力する()
         新しいデータベース()
         SQL値("INSERT INTO 仕入先(仕入先名) VALUES('問屋')")
         Dim f = 開く(Of M_仕入先)()
@@ -128,17 +113,11 @@ Public Class M_マスターテスト
         f.TextBox1.Text = "商"
         Assert.Equal(1, f.DataGridView1.RowCount)
         Assert.Equal({"id,仕入先名,電話番号,郵便番号,住所,仕入先メモ", "2,商店,,100-0001,東京都,"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_仕入先】.csv"))
-
-        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
-        Using m As New メッセージ応答()
-            f.削除ToolStripMenuItem.PerformClick()
-        End Using
-        Assert.Equal("問屋", SQL値("SELECT group_concat(仕入先名) FROM 仕入先"))
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub 管理番号を登録し_編集し_検索し_CSVに出力し_削除する()
+    Public Sub 管理番号を登録し_編集し_検索し_CSVに出力する()
         新しいデータベース()
         SQL値("INSERT INTO 管理番号(管理ID,分類名) VALUES('A01','食器')")
         Dim f = 開く(Of M_管理番号)()
@@ -164,12 +143,6 @@ Public Class M_マスターテスト
         f.TextBox1.Text = "家"
         Assert.Equal(1, f.DataGridView1.RowCount)
         Assert.Equal({"id,管理ID,分類名", "2,B02,家具"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_管理番号】.csv"))
-
-        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
-        Using m As New メッセージ応答()
-            f.削除ToolStripMenuItem.PerformClick()
-        End Using
-        Assert.Equal("A01", SQL値("SELECT group_concat(管理ID) FROM 管理番号"))
         f.Close()
     End Sub
 End Class

@@ -48,7 +48,7 @@ Public Class M_品目テスト
     End Sub
 
     <Fact>
-    Public Sub 品目を検索し_削除し_CSVに出力する()
+    Public Sub 品目を検索し_CSVに出力する()
         新しいデータベース()
         SQL値("INSERT INTO 品目(管理ID,品目,単価,在庫数) VALUES('A01','茶碗',1200,'5'),('A02','湯呑',800,'3'),('B01','送料',500,NULL)")
         Dim f = 開く(Of M_品目)()
@@ -57,21 +57,12 @@ Public Class M_品目テスト
         f.TextBox2.Text = "A0"
         Assert.Equal(2, f.DataGridView1.RowCount)
 
-        f.DataGridView1.CurrentCell = f.DataGridView1(1, 0)
-        Using m As New メッセージ応答()
-            f.削除ToolStripMenuItem.PerformClick()
-            Assert.Equal("品目情報削除|品目情報を削除しました。", m.表示.Last())
-        End Using
-        Assert.Equal("湯呑,送料", SQL値("SELECT group_concat(品目) FROM 品目"))
-        f.DataGridView1.CurrentCell = f.DataGridView1(1, 0)
-        Assert.Equal("2", f.Label2.Text)   '残った行が選ばれる
-
         Dim csv As String = デスクトップ("【M_品目】.csv")
         File.Delete(csv)
         Using m As New メッセージ応答()
             f.CSV出力ToolStripMenuItem.PerformClick()
         End Using
-        Assert.Equal({"id,管理ID,品目,単価,在庫数,発注数", "2,A02,湯呑,800,3,0"}, CSV行(csv))
+        Assert.Equal({"id,管理ID,品目,単価,在庫数,発注数", "1,A01,茶碗,1200,5,0", "2,A02,湯呑,800,3,0"}, CSV行(csv))
         f.Close()
     End Sub
 

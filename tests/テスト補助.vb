@@ -43,6 +43,11 @@ Module テスト補助
     Public Function CSV行(ファイル As String) As String()
         Return File.ReadAllLines(ファイル, Encoding.GetEncoding("shift_jis"))
     End Function
+
+    ' グリッドに並ぶ行の、列の値をカンマでつないだもの
+    Public Function 列の値(g As DataGridView, 列 As String) As String
+        Return String.Join(",", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(列).Value)))
+    End Function
 End Module
 
 ' 表示されたメッセージボックスを記録し、順に指定の応答（既定は OK）で閉じる
