@@ -9,7 +9,7 @@
 CREATE TABLE IF NOT EXISTS 受注 (
     ID            INTEGER PRIMARY KEY,      -- deliberately NOT AUTOINCREMENT: the registration forms rely on the re-inserted order getting its old rowid, so ID = 受注ID
     受注ID        TEXT UNIQUE,              -- set explicitly: '0' placeholder, then the placeholder's ID; auction ID on CSV import
-    取引先ID      TEXT,                     -- RowFilter LIKE
+    取引先ID      TEXT,                     -- RowFilter: equal to the picked 取引先's ID
     受注元ID      INTEGER,
     取引先        TEXT,                     -- RowFilter LIKE
     受注日        TEXT,                     -- RowFilter LIKE; '0' in the placeholder, otherwise CStr(Date) / yyyy/MM/dd
@@ -48,7 +48,7 @@ CREATE TABLE IF NOT EXISTS 受注明細 (
 CREATE TABLE IF NOT EXISTS 請求 (
     ID            INTEGER PRIMARY KEY AUTOINCREMENT,
     受注ID        TEXT UNIQUE,              -- RowFilter LIKE; duplicate insert is reported as "already added"
-    取引先ID      TEXT,                     -- RowFilter LIKE
+    取引先ID      TEXT,                     -- RowFilter: equal to the picked 取引先's ID
     請求書番号    TEXT,                     -- RowFilter LIKE
     請求日        TEXT,
     支払い期限    TEXT,
