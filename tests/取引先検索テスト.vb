@@ -4,14 +4,13 @@ Public Class 取引先検索テスト
     ' 検索窓のダブルクリックで取引先一覧の先頭を選んで検索し「検索後の列の値 / クリア後の列の値」を返す
     Private Function 選んで検索(Of T As {Form, New})() As String
         Dim f = 開く(Of T)()
-        Dim 部品 = Function(名前 As String) f.Controls.Find(名前, True)(0)
         Using p As New 画面応答(Of F_受注登録_取引先選択)(Sub(x) 選んで決定(x, 0))
-            ダブルクリック(部品("TextBox2"))
+            ダブルクリック(部品(f, "TextBox2"))
         End Using
-        Dim g As DataGridView = CType(部品("DataGridView1"), DataGridView)
-        CType(部品("Button1"), Button).PerformClick()
+        Dim g As DataGridView = CType(部品(f, "DataGridView1"), DataGridView)
+        CType(部品(f, "Button1"), Button).PerformClick()
         Dim 結果 As String = 列の値(g, "受注ID")
-        CType(部品("Button2"), Button).PerformClick()
+        CType(部品(f, "Button2"), Button).PerformClick()
         結果 &= "/" & 列の値(g, "受注ID")
         f.Close()
         Return 結果

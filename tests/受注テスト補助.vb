@@ -33,7 +33,7 @@ Module 受注テスト補助
         CType(部品(f, "Button4"), Button).PerformClick()
     End Sub
 
-    Private Function 部品(f As Form, 名前 As String) As Control
+    Public Function 部品(f As Form, 名前 As String) As Control
         Return f.Controls.Find(名前, True)(0)
     End Function
 
