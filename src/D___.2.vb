@@ -104,7 +104,7 @@ Public Class D_仕入
                         Dim columnStrList As New List(Of String)
                         For c As Integer = 0 To DataGridView1.Columns.Count - 1
                             ' DBNull values become empty fields.
-                            columnStrList.Add(DataGridView1(c, r).Value.ToString())
+                            columnStrList.Add(CSV項目(DataGridView1(c, r).Value))
                         Next
 
                         'リストを","で区切って出力

@@ -94,7 +94,7 @@ Public Class D_請求
                         For j = 0 To DataGridView1.Columns.Count - 1
                             ' A NULL database value arrives as DBNull and is written as an empty
                             ' field.
-                            lst.Add(DataGridView1(j, i).Value.ToString)
+                            lst.Add(CSV項目(DataGridView1(j, i).Value))
                         Next
                         Dim line = lst.ToArray
                         ' csvの区切り文字(, comma)で連結

@@ -98,11 +98,20 @@ Public Class F_CSVインポート
         MyTextFieldParser.HasFieldsEnclosedInQuotes = True   '引用符使用
         MyTextFieldParser.TrimWhiteSpace = True   '各フィールドの先頭にある空白や文字が取り除かれる
 
-        Do Until MyTextFieldParser.EndOfData
-            Dim currentFields As String() = MyTextFieldParser.ReadFields
-            dataArray.Add(currentFields)
-        Loop
-        MyTextFieldParser.Close()
+        Try
+            Do Until MyTextFieldParser.EndOfData
+                Dim currentFields As String() = MyTextFieldParser.ReadFields
+                dataArray.Add(currentFields)
+            Loop
+        Catch ex As FileIO.MalformedLineException
+            '読めない行があれば何も取り込まずに戻す
+            MessageBox.Show("CSVファイルを読み込めませんでした。" & vbCrLf & ex.Message, "[オークション] CSVファイルのインポート", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Label1.Text = ""
+            Button1.Enabled = True
+            Exit Sub
+        Finally
+            MyTextFieldParser.Close()
+        End Try
 
         'データセット作成
         Dim ds As New DataTable
@@ -209,10 +218,10 @@ Public Class F_CSVインポート
                 'SettlementDueDate = 支払い期限
                 totalSDh = totalTes
                 ' The number of days until payment is due comes from the registry, with 30 when
-                ' the value is missing. When the key itself is absent, GetValue returns Nothing
-                ' and CInt turns that into 0.
-                pdline = CInt(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm",
-"pdline", 30))
+                ' the value is missing. When the key itself is absent, GetValue returns Nothing,
+                ' which also gives 30.
+                pdline = CInt(If(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm",
+"pdline", 30), 30))
                 totalSDh = totalTes.AddDays(pdline)
 
                 '請求テーブルの追加クエリ

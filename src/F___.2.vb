@@ -148,7 +148,7 @@ Public Class F_請求
                 ' With TextBox3 = "12" and the other boxes empty, this reads ('' = '' Or 取引先ID = '') And
                 ' 受注ID LIKE '%12%' And 請求書番号 LIKE '%%' and 宛名 LIKE '%%'. The filter works on rows
                 ' already loaded and runs no query.
-                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' and 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' and 宛名 LIKE '%{3}%'", Label6.Text, 検索語(TextBox3.Text), TextBox1.Text, 検索語(TextBox2.Text))
 
                 ' Label7, the 検索結果 divider, doubles as the flag that a search is active, and the
                 ' no-result checks here, in ComboBox1_TextChanged and in f_closed read it.
@@ -240,7 +240,7 @@ Public Class F_請求
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
-        If TextBox2.TextLength = 0 And TextBox3.TextLength = 0 And TextBox1.TextLength = 0 Then
+        If TextBox2.TextLength = 0 And TextBox3.TextLength = 0 And TextBox1.TextLength = 0 And Not Label7.Visible Then
         Else
 
             Label6.Text = "取引先ID"
@@ -259,7 +259,7 @@ Public Class F_請求
 
                 .RowFilter = ""
                 ' TextBox2 was just cleared, so this filter leaves out the 宛名 term.
-                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%'", Label6.Text, TextBox3.Text, TextBox1.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%'", Label6.Text, 検索語(TextBox3.Text), TextBox1.Text)
 
                 Label7.Visible = False
 
@@ -307,9 +307,9 @@ Public Class F_請求
         ' reloads the list from the database.
         AddHandler dlg.FormClosed, AddressOf f_closed
 
-        ' GetValue gives the default 30 when the value is missing, but Nothing when the key itself
-        ' is missing, which converts to 0 days.
-        Dim pdline As Integer = Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30)
+        ' GetValue gives the default 30 when the value is missing, and Nothing when the key itself
+        ' is missing, which also gives 30 days.
+        Dim pdline As Integer = If(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30), 30)
         dlg.DateTimePicker1.Value = Today.AddDays(pdline)
 
         dlg.Label5.DataBindings.Add(New Binding("Text", BindingSource1, "ID"))
@@ -454,11 +454,12 @@ Public Class F_請求
         If result1 = DialogResult.Cancel Then
             Exit Sub
         ElseIf result1 = DialogResult.OK Then
-            ' The two UPDATEs run without a transaction, so if the 受注 update throws, the 納品日
-            ' already written to 請求 stays.
+            ' The two UPDATEs run in one transaction, so if the 受注 update throws, the 納品日
+            ' written to 請求 is rolled back too.
             Try
                 '請求
                 cn.Open()
+                Dim tr As SQLiteTransaction = cn.BeginTransaction()
                 ' Every 請求 row with this 受注ID gets the date, not only the selected one.
                 Dim sql As String = "UPDATE 請求 set '納品日' = @date where 受注ID = @id"
                 cmd = New SQLiteCommand(sql, cn)
@@ -472,6 +473,7 @@ Public Class F_請求
                 cmd.Parameters.AddWithValue("@printed", Label12.Text)
                 cmd.Parameters.AddWithValue("@id", Label3.Text)
                 cmd.ExecuteNonQuery()
+                tr.Commit()
                 cn.Close()
 
                 Dim result5 As DialogResult = MessageBox.Show("納品フォームへ追加しました。", "納品フォームへ追加", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -548,10 +550,10 @@ Public Class F_請求
                 DataGridView2.Columns(14).Width = 80 '発注番号
 
             Catch ex As Exception
-                ' Every exception lands here and shows the already-added message, whatever its
-                ' cause. cn is closed so later Open calls start from a closed connection.
+                ' Every exception lands here and is shown with its own message. cn is closed so
+                ' later Open calls start from a closed connection.
                 cn.Close()
-                Dim result3 As DialogResult = MessageBox.Show("この受注IDは既に納品フォームに追加されています。", "納品フォームへ追加", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Dim result3 As DialogResult = MessageBox.Show("納品フォームへ追加できませんでした。" & vbCrLf & ex.Message, "エラーコード：F_請求-納品T-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub

@@ -147,7 +147,7 @@ Public Class F_受注
             With CType(BindingSource1.DataSource, DataTable).DefaultView
                 .RowFilter = ""
                 ' An empty box becomes '%%', which puts no limit on that column.
-                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text)
+                .RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, 検索語(TextBox2.Text))
             End With
             If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
                 Label7.Visible = True
@@ -222,8 +222,8 @@ Public Class F_受注
     End Sub
     'クリアボタン
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        '取引先、受注日、受注IDのいずれかに文字があれば消す
-        If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
+        '取引先、受注日、受注IDのいずれかに文字があるか、検索中（Label7 表示）なら消す
+        If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 OrElse Label7.Visible Then
             Label6.Text = "取引先ID"
             TextBox2.Clear()
             TextBox3.Clear()
@@ -287,9 +287,9 @@ Public Class F_受注
         seirnkyu = kyou.ToString("yyyy/MM/dd")
         Dim dayline As Integer
         Dim day As Date
-        ' GetValue yields 30 only when the dsm key exists without a pdline value; with no key at
-        ' all it returns Nothing, which converts to 0 days.
-        dayline = Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30)
+        ' GetValue yields 30 when the dsm key exists without a pdline value; with no key at
+        ' all it returns Nothing, which also gives 30 days.
+        dayline = If(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30), 30)
         day = DateAndTime.Today
         ' The due date is today plus pdline days, so with 30 a bill made today falls due 30 days
         ' later.
@@ -326,16 +326,17 @@ Public Class F_受注
             tuki = day1.ToString("yy")
             'data.dbにInsertする SQLite3
             Try
-                ' The 請求 row is written before the order is marked, so if the INSERT throws, the
-                ' UPDATE never runs and the order stays in the list.
+                ' The 請求 row and the order's mark are written in one transaction, so if either
+                ' throws, neither stays and the order stays in the list.
                 cn.Open()
+                Dim tr As SQLiteTransaction = cn.BeginTransaction()
                 Dim sql = "INSERT INTO 請求('受注ID','取引先ID','請求書番号','請求日','支払い期限','宛名','敬称','請求金額','ステータス') VALUES(@jid,@tid,@no,@sday,@limit,@name,'様',@amount,@status)"
                 cmd = New SQLiteCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@jid", Label3.Text)
                 cmd.Parameters.AddWithValue("@tid", Label10.Text)
-                ' The invoice number is year, 受注ID and 取引先ID joined with no separator; year 25, 受注ID
-                ' 12 and 取引先ID 340 give "2512340".
-                cmd.Parameters.AddWithValue("@no", tuki & Label3.Text & Label10.Text)
+                ' The invoice number is year and 受注ID, then "-" and 取引先ID; year 25, 受注ID 12 and
+                ' 取引先ID 340 give "2512-340" (without the "-", 1 and 23 would match 12 and 3).
+                cmd.Parameters.AddWithValue("@no", tuki & Label3.Text & "-" & Label10.Text)
                 ' CStr turns the Date back into text using the current culture's short date
                 ' pattern, so the stored form follows that pattern, not the yyyy/MM/dd used above.
                 cmd.Parameters.AddWithValue("@sday", CStr(seirnkyu))
@@ -344,15 +345,14 @@ Public Class F_受注
                 cmd.Parameters.AddWithValue("@amount", CStr(uriage))
                 cmd.Parameters.AddWithValue("@status", Label11.Text)
                 cmd.ExecuteNonQuery()
-                cn.Close()
                 '受注情報の納品日にUpdateで書き込む
-                cn.Open()
                 ' Any 納品日 other than '0' drops the order out of the list query in
                 ' ComboBox1_TextChanged.
                 Dim sql2 As String = "UPDATE 受注 set '納品日' = '未納' where 受注ID = @id"
                 cmd = New SQLiteCommand(sql2, cn)
                 cmd.Parameters.AddWithValue("@id", Label3.Text)
                 cmd.ExecuteNonQuery()
+                tr.Commit()
                 cn.Close()
 
                 'DataGridViewで選択されている行を削除
@@ -368,12 +368,15 @@ Public Class F_受注
                 If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index Else Label3.Text = ""
                 '完了
                 MessageBox.Show("請求フォームへ移動しました。", "請求フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Catch ex As Exception
+            Catch ex As SQLiteException When ex.ResultCode = SQLiteErrorCode.Constraint
                 ' The connection is closed here because a later cn.Open on a still-open connection
-                ' throws.
+                ' throws. Closing also rolls back what was not committed.
                 cn.Close()
-                ' Every exception in the block lands here, not only a duplicate.
+                ' 請求.受注ID is UNIQUE, so a constraint error means the bill already exists.
                 MessageBox.Show("この受注IDは既に請求フォームに追加されています。", "請求フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Catch ex As Exception
+                cn.Close()
+                MessageBox.Show("請求フォームへ移動できませんでした。" & vbCrLf & ex.Message, "エラーコード：F_受注-請求T-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -406,6 +409,7 @@ Public Class F_受注
             MessageBox.Show("受注登録を開始できませんでした。", "エラーコード：F_受注-受注登録Tool", MessageBoxButtons.OK, MessageBoxIcon.Error)
             cn.Close()
             Me.Close()
+            Exit Sub
         End Try
         Dim 受注 As New F_受注登録
         AddHandler 受注.FormClosed, AddressOf f_closed
@@ -451,7 +455,7 @@ Public Class F_受注
         tuki = day1.ToString("yy")
         '見積書コード入力
         受注.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
-        受注.TextBox2.Text = tuki & Label3.Text & Label10.Text
+        受注.TextBox2.Text = tuki & Label3.Text & "-" & Label10.Text
         '受注日入力
         受注.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
         '取引先入力
@@ -460,6 +464,7 @@ Public Class F_受注
         受注.ComboBox1.Text = "様"
         '開く
         受注.ShowDialog()
+        受注.Dispose() '閉じたら BindingSource1 への結び付きごと捨てる
     End Sub
 
     '外注発注書作成
@@ -476,7 +481,7 @@ Public Class F_受注
         tuki = day1.ToString("yy")
         '見積書コード入力
         発注.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
-        発注.TextBox2.Text = tuki & Label3.Text & Label10.Text
+        発注.TextBox2.Text = tuki & Label3.Text & "-" & Label10.Text
         '受注日入力
         発注.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
         '取引先入力
@@ -485,6 +490,7 @@ Public Class F_受注
         発注.ComboBox1.Text = "様"
         '開く
         発注.ShowDialog()
+        発注.Dispose()
     End Sub
 
     '右クリックコンテキストメニュー内容

@@ -144,7 +144,7 @@ Public Class F_領収
 
             ' The picked 取引先ID is matched exactly and the other fields with LIKE '%x%', so an empty
             ' field does not narrow the result.
-            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, 検索語(TextBox3.Text), 検索語(TextBox1.Text), 検索語(TextBox2.Text))
 
             If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
                 ' Label7 visible marks an active search; the no-result messages below show only
@@ -238,8 +238,9 @@ Public Class F_領収
     ''' 取引先IDを空で初期化
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ' Clearing acts only when a search box has text, otherwise nothing is reset.
-        If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 Then
+        ' Clearing acts only when a search box has text or a search is active (Label7 shown),
+        ' otherwise nothing is reset.
+        If TextBox2.TextLength <> 0 OrElse TextBox3.TextLength <> 0 OrElse TextBox1.TextLength <> 0 OrElse Label7.Visible Then
             ' Label6 ends up empty either way, because the check below clears the placeholder
             ' again.
             Label6.Text = "取引先ID"
@@ -259,7 +260,7 @@ Public Class F_領収
             dv = DirectCast(BindingSource1.DataSource, DataTable).DefaultView
             dv.RowFilter = ""
 
-            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, TextBox3.Text, TextBox1.Text, TextBox2.Text)
+            dv.RowFilter = String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 請求書番号 LIKE '%{2}%' And 宛名 LIKE '%{3}%'", Label6.Text, 検索語(TextBox3.Text), 検索語(TextBox1.Text), 検索語(TextBox2.Text))
 
             ' Hiding Label7 marks that no search is active.
             Label7.Visible = False
@@ -484,6 +485,7 @@ Public Class F_領収
         If MessageBox.Show("[ " & Label9.Text & " ] で納品フォームへ追加します。", "納品フォームへ追加", MessageBoxButtons.OKCancel, MessageBoxIcon.Asterisk) = DialogResult.OK Then
             Try
                 cn.Open()
+                Dim tr As SQLiteTransaction = cn.BeginTransaction() '二つの更新はまとめて書く
 
                 ' 請求テーブル納品日更新
                 Dim query As String = "UPDATE 請求 set '納品日' = @deliveryDate where 受注ID = @orderId"
@@ -499,6 +501,7 @@ Public Class F_領収
                 cmd.Parameters.AddWithValue("@deliveryNoteDate", Label12.Text)
                 cmd.Parameters.AddWithValue("@orderId", Label3.Text)
                 cmd.ExecuteNonQuery()
+                tr.Commit()
 
                 cn.Close()
 
@@ -580,9 +583,9 @@ Public Class F_領収
                 DataGridView2.Columns(14).Width = 80
             Catch ex As Exception
                 ' Closing here keeps the shared connection from staying open, since the next
-                ' cn.Open would fail on an open connection.
+                ' cn.Open would fail on an open connection. An uncommitted update is rolled back.
                 cn.Close()
-                MessageBox.Show("この受注IDは既に納品フォームに追加されています。", "納品フォームへ追加", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("納品フォームへ追加できませんでした。" & vbCrLf & ex.Message, "エラーコード：F_領収-納品T-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If

@@ -171,10 +171,10 @@ Public Class F_仮受注
 
             'Default状態にしてから検索（フィルタリング）状態にする
             dv.RowFilter = ""
-            ' Only the company name needs its single quotes doubled for the filter literal.
+            ' Only the company name goes through 検索語 (quotes doubled, [ ] * % taken as text).
             ' TextBox3 accepts digits only, and Label2 holds only digits and '/'.
             dv.RowFilter =
-                String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, TextBox2.Text.Replace("'", "''"))
+                String.Format("('{0}' = '' Or 取引先ID = '{0}') And 受注ID LIKE '%{1}%' And 受注日 LIKE '%{2}%' And 取引先 LIKE '%{3}%'", Label6.Text, TextBox3.Text, Label2.Text, 検索語(TextBox2.Text))
 
             If TextBox2.TextLength <> 0 Or TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0 Then
                 Label7.Visible = True
@@ -262,8 +262,8 @@ Public Class F_仮受注
 
     '「クリア」ボタン：確定
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        ' Clear does nothing unless at least one filter box has text.
-        If TextBox2.TextLength <> 0 Or TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0 Then
+        ' Clear does nothing unless a filter box has text or a search is active (Label7 shown).
+        If TextBox2.TextLength <> 0 Or TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0 Or Label7.Visible Then
             Label6.Text = "取引先ID"
             TextBox2.Clear()
             TextBox3.Clear()
@@ -353,6 +353,7 @@ Public Class F_仮受注
             MessageBox.Show("仮受注登録を開始できませんでした。", "エラーコード：F_仮受注-受注登録Tool", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             cn.Close()
             Me.Close()
+            Exit Sub
         End Try
 
         Dim F_受注登録 As New F_仮受注登録
@@ -398,12 +399,12 @@ Public Class F_仮受注
 
         Dim yyyy As Integer
         ' This is the two-digit year as a number. In 2016 it is 16, so quote ID 123 with company
-        ' ID 45 gives the number "1612345".
+        ' ID 45 gives the number "16123-45".
         yyyy = Date.Parse(Today).ToString("yy")
         '受注IDラベルを連動
         F_見積書作成.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
         '見積NOフィールドを連動
-        F_見積書作成.TextBox2.Text = yyyy & Label3.Text & Label10.Text
+        F_見積書作成.TextBox2.Text = yyyy & Label3.Text & "-" & Label10.Text
         '見積日付フィールドを連動
         F_見積書作成.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
 
@@ -412,6 +413,7 @@ Public Class F_仮受注
         F_見積書作成.ComboBox1.Text = "様"
 
         F_見積書作成.ShowDialog()
+        F_見積書作成.Dispose() '閉じたら BindingSource1 への結び付きごと捨てる
 
     End Sub
 

@@ -276,11 +276,11 @@ Public Class F_受注登録
             ' A non-empty TextBox4 means the item's stock is managed. Label28 still holding its
             ' design text means no purchase was picked.
             MessageBox.Show("在庫管理している品目は仕入額を一覧から選択してください。", "受注明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        ElseIf TextBox1.Text.IndexOf("/") >= 0 Then
-            ' The key filters on TextBox1 and TextBox8 accept character 47 ("/") because it lies
-            ' between "." and "0". These checks reject it here.
+        ElseIf TextBox1.TextLength > 0 AndAlso Not Double.TryParse(TextBox1.Text, 0.0) Then
+            ' The key filters on TextBox1 and TextBox8 accept "/" (character 47, between "." and
+            ' "0") and any number of dots. These checks reject what is not a number, e.g. "1/2", "." or "1.2.3".
             MessageBox.Show("仕入額を正しく入力してください。", "受注明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        ElseIf TextBox8.Text.IndexOf("/") >= 0 Then
+        ElseIf TextBox8.TextLength > 0 AndAlso Not Double.TryParse(TextBox8.Text, 0.0) Then
             MessageBox.Show("外注費を正しく入力してください。", "受注明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
             '仕入残数が0の場合はメッセージをだす
@@ -299,8 +299,8 @@ Public Class F_受注登録
             End If
             '品目ID
             If Label6.Text = "品目ID" Then Label6.Text = "0"
-            '単価
-            If TextBox7.TextLength = 0 Then TextBox7.Text = "0"
+            '単価（マイナスだけのときも 0）
+            If TextBox7.TextLength = 0 OrElse TextBox7.Text = "-" Then TextBox7.Text = "0"
             '外注費
             If TextBox8.TextLength = 0 Then TextBox8.Text = "0"
             '仲介金
@@ -450,6 +450,7 @@ Public Class F_受注登録
                 cmd = New SQLiteCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@ID", Label13.Text)
                 cmd.ExecuteNonQuery()
+                cn.Close()
             Catch ex As Exception
                 cn.Close()
             End Try
@@ -684,9 +685,9 @@ Public Class F_受注登録
             ' Rebinding makes Label29 follow the selected line in BindingSource2.
             Label29.DataBindings.Add(New Binding("Text", BindingSource2, "仕入ID"))
             cn.Open()
-            ' A stored 残数 of "0", empty, or the design text means no purchase was tracked, so no
-            ' write is made.
-            If Label30.Text <> "m残数" AndAlso Label30.Text <> "" AndAlso Label30.Text <> "0" Then
+            ' A stored 残数 that is empty or the design text means no purchase was tracked, so no
+            ' write is made. A stored "0" is a purchase that had nothing left and is written back.
+            If Label30.Text <> "m残数" AndAlso Label30.Text <> "" Then
                 '仕入(残数)のTBL'BindingSource5'---------------------------------------------------------------------------------------------------------
                 dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE ID = @ID", cn)
                 dadp.SelectCommand.Parameters.AddWithValue("@ID", Label29.Text)
@@ -703,8 +704,8 @@ Public Class F_受注登録
                 cmd.Parameters.AddWithValue("@ID", Label29.Text)
                 cmd.ExecuteNonQuery()
             End If
-            ' A stored 在庫数 of "0" or empty means no stock was tracked for the item.
-            If TextBox4.Text <> "" AndAlso TextBox4.Text <> "0" Then
+            ' A stored 在庫数 that is empty means no stock was tracked for the item; "0" is written back.
+            If TextBox4.Text <> "" Then
                 dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE ID = @ID", cn)
                 dadp.SelectCommand.Parameters.AddWithValue("@ID", Label31.Text)
                 dadp.Fill(品目set, "t_品目")
@@ -806,7 +807,7 @@ Public Class F_受注登録
                 ' Here keisan is still the raw setting, and the tax part is x·rate/(100+rate). With
                 ' a setting of 10, 110 becomes 110 − 10 = 100; with 8, 108 becomes 100.
                 keisan = CDbl(TextBox10.Text) * keisan / (100 + keisan)
-                TextBox10.Text = CDbl(TextBox10.Text) - keisan
+                TextBox10.Text = CInt(CDbl(TextBox10.Text) - keisan) '円未満は丸める（明細登録は整数で読む）
             End If
         Else
             If TextBox10.Text = "0" Or TextBox10.Text = "" Then
@@ -819,7 +820,7 @@ Public Class F_受注登録
                 ' Unchecking adds tax to the current value, not recomputed from 単価. With a setting
                 ' of 10, 100 becomes 110.
                 keisan = CInt(TextBox10.Text) * keisan
-                TextBox10.Text = CInt(TextBox10.Text) + keisan
+                TextBox10.Text = CInt(CInt(TextBox10.Text) + keisan)
             End If
         End If
     End Sub

@@ -124,7 +124,7 @@ Public Class F_商品仕入
             Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
             dv.RowFilter = "" '一度フィルタリングを解除しないと正しく動作しない
             ' Both terms match substrings. An empty box matches every row for that column.
-            dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", TextBox3.Text, TextBox1.Text)
+            dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", 検索語(TextBox3.Text), 検索語(TextBox1.Text))
             If (TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0) Then
                 Label7.Visible = True
             End If
@@ -208,7 +208,7 @@ Public Class F_商品仕入
         If TextBox3.TextLength >= 0 And TextBox1.TextLength >= 0 Then
             Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
             dv.RowFilter = "" '一度フィルタリングを解除しないと正しく動作しない
-            dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", TextBox3.Text, TextBox1.Text)
+            dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", 検索語(TextBox3.Text), 検索語(TextBox1.Text))
             Label7.Visible = False
         End If
     End Sub
@@ -256,7 +256,7 @@ Public Class F_商品仕入
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
         dv.RowFilter = "" '一度フィルタリングを解除しないと正しく動作しない
         ' The search filter is applied again so the reloaded list still matches the search boxes.
-        dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", TextBox3.Text, TextBox1.Text)
+        dv.RowFilter = String.Format("管理ID LIKE '%{0}%' And 品目 LIKE '%{1}%'", 検索語(TextBox3.Text), 検索語(TextBox1.Text))
         If (TextBox3.TextLength <> 0 Or TextBox1.TextLength <> 0) Then
             Label7.Visible = True
         End If
@@ -532,6 +532,7 @@ Public Class F_商品仕入
                             DataGridView1.CurrentCell = DataGridView1(1, i)
                             MessageBox.Show("仕入を破棄しました。", "仕入破棄", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Catch ex As Exception
+                            cn.Close()
                             MessageBox.Show("仕入破棄に失敗しました。", "エラーコード：F_商品仕入_破棄TSMI-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
@@ -550,7 +551,8 @@ Public Class F_商品仕入
         Else
             ToolStripTextBox2.Text = Label19.Text
         End If
-        If ToolStripTextBox2.Text = "0" Then
+        ' A "0" set above is cleared at once by the box's TextChanged, so an empty box is the zero case.
+        If ToolStripTextBox2.Text = "" Then
             上記の数量を破棄ToolStripMenuItem.Enabled = False
         Else
             上記の数量を破棄ToolStripMenuItem.Enabled = True

@@ -44,6 +44,8 @@ Partial Public Class F_納品書作成
             PrintControl1.PrintPage(e.Graphics)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ipagenum = 0 '次の印刷は 1 ページ目から（このページで終える）
+            e.HasMorePages = False
         End Try
     End Sub
 
@@ -65,10 +67,10 @@ Partial Public Class F_納品書作成
         ' that selects the template.
         Dim pagenum As Integer '印刷するページ数
         ' Ten rows is the capacity of the first-page item table, i1..i10. Any count up to ten fits
-        ' on one sheet.
+        ' on one sheet; more take two (rows after the thirtieth are not printed).
         If DataGridView1.RowCount <= 10 Then
             pagenum = 1
-        ElseIf 10 > DataGridView1.RowCount <= 30 Then
+        ElseIf DataGridView1.RowCount > 10 Then
             pagenum = 2
         End If
         Try
@@ -657,9 +659,9 @@ Partial Public Class F_納品書作成
                     PrintControl2.SetTableCellText("Table1", "q17", DataGridView1.Item(2, 26).Value)
                     PrintControl2.SetTableCellText("Table1", "q18", DataGridView1.Item(2, 27).Value)
                     PrintControl2.SetTableCellText("Table1", "q19", DataGridView1.Item(2, 28).Value)
-                ElseIf DataGridView1.RowCount() = 30 Then
-                    ' Thirty rows is the largest count with its own branch. It fills i1..i20 from
-                    ' rows 10 to 29.
+                ElseIf DataGridView1.RowCount() >= 30 Then
+                    ' Thirty rows or more fill i1..i20 from rows 10 to 29; there is no template for a
+                    ' third page.
                     PrintControl2.SetTableCellText("Table1", "i1", DataGridView1.Item(0, 10).Value)
                     PrintControl2.SetTableCellText("Table1", "i2", DataGridView1.Item(0, 11).Value)
                     PrintControl2.SetTableCellText("Table1", "i3", DataGridView1.Item(0, 12).Value)
@@ -701,22 +703,20 @@ Partial Public Class F_納品書作成
                     PrintControl2.SetTableCellText("Table1", "q19", DataGridView1.Item(2, 28).Value)
                     PrintControl2.SetTableCellText("Table1", "q20", DataGridView1.Item(2, 29).Value)
                 End If
-                ' Thirty rows fill the ten first-page cells and the twenty second-page cells. Only
-                ' a count above thirty asks for a further page.
-                If DataGridView1.RowCount > 30 Then
-                    e.HasMorePages = True
-                Else
-                    e.HasMorePages = False
-                    ' Resetting the counter after the second page lets the next print job open the
-                    ' first-page template again instead of continuing from page 2.
-                    ipagenum = 0
-                End If
+                ' Thirty rows fill the ten first-page cells and the twenty second-page cells, and
+                ' the second page is the last.
+                e.HasMorePages = False
+                ' Resetting the counter after the second page lets the next print job open the
+                ' first-page template again instead of continuing from page 2.
+                ipagenum = 0
             End If
             ' This draws the template onto the Graphics of the page being printed. It runs after
             ' every field for this page is set, so the drawn sheet carries those values.
             PrintControl2.PrintPage(e.Graphics)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ipagenum = 0 '次の印刷は 1 ページ目から（このページで終える）
+            e.HasMorePages = False
         End Try
     End Sub
 

@@ -289,11 +289,12 @@ Public Class F_仮受注登録
             MessageBox.Show("在庫管理している品目は仕入額を一覧から選択してください。", "見積明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        If TextBox1.Text.IndexOf("/") >= 0 Then
+        ' "/" and extra dots get through the key filters, so anything that is not a number is refused.
+        If TextBox1.TextLength > 0 AndAlso Not Double.TryParse(TextBox1.Text, 0.0) Then
             MessageBox.Show("仕入額を正しく入力してください。", "見積明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        If TextBox8.Text.IndexOf("/") >= 0 Then
+        If TextBox8.TextLength > 0 AndAlso Not Double.TryParse(TextBox8.Text, 0.0) Then
             MessageBox.Show("外注費を正しく入力してください。", "見積明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
@@ -318,8 +319,8 @@ Public Class F_仮受注登録
             Label6.Text = "0"
         End If
 
-        ' Empty amount boxes become "0" so the parses below do not fail on them.
-        If TextBox7.TextLength = 0 Then
+        ' Empty amount boxes, and a price of only "-", become "0" so the parses below do not fail on them.
+        If TextBox7.TextLength = 0 OrElse TextBox7.Text = "-" Then
             TextBox7.Text = "0"
         End If
 
@@ -478,7 +479,7 @@ Public Class F_仮受注登録
                     cmd = New SQLiteCommand(str, cn)
                     cmd.Parameters.AddWithValue("@juchuID", Label13.Text)
                     cmd.ExecuteNonQuery()
-
+                    cn.Close()
                 Catch ex As Exception
                     cn.Close()
                 End Try
@@ -707,9 +708,9 @@ Public Class F_仮受注登録
 
                 cn.Open()
 
-                ' A stored remainder of 0 or empty is never written back, and neither is a stored
-                ' stock of 0 or empty.
-                If Not (Label30.Text = "m残数" Or Label30.Text = "" Or Label30.Text = "0") Then
+                ' A stored remainder that is empty is never written back, and neither is an empty
+                ' stored stock. A stored 0 is written back.
+                If Not (Label30.Text = "m残数" Or Label30.Text = "") Then
 
                     dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE ID = @ID", cn)
                     dadp.SelectCommand.Parameters.AddWithValue("@ID", Label29.Text)
@@ -727,7 +728,7 @@ Public Class F_仮受注登録
                     cmd.ExecuteNonQuery()
                 End If
 
-                If Not TextBox4.Text = "" AndAlso Not TextBox4.Text = "0" Then
+                If Not TextBox4.Text = "" Then
 
                     dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE ID = @ID", cn)
                     dadp.SelectCommand.Parameters.AddWithValue("@ID", Label31.Text)
@@ -840,7 +841,7 @@ Public Class F_仮受注登録
             ' Checked means the brokerage already includes tax, whose part is x·tax/(100+tax).
             ' With tax 10, 1100 becomes 1100 - 100 = 1000; with 8, 1080 becomes 1000.
             tax = TextBox10.Text * tax / (100 + tax)
-            TextBox10.Text = TextBox10.Text - tax
+            TextBox10.Text = CInt(TextBox10.Text - tax) '円未満は丸める（明細登録は整数で読む）
 
         ElseIf CheckBox2.Checked = False Then
             If TextBox10.Text = "0" Or TextBox10.Text = "" Then
@@ -856,7 +857,7 @@ Public Class F_仮受注登録
             End If
 
             tax = CInt(TextBox10.Text) * tax
-            TextBox10.Text = CInt(TextBox10.Text) + tax
+            TextBox10.Text = CInt(CInt(TextBox10.Text) + tax)
 
         End If
     End Sub

@@ -25,16 +25,19 @@ Public Class F_受注登録_取引先選択
         '取引先テーブル抽出処理
         '接続を開く
         cn.Open()
-        'DataAdapterを使ってデータを取得
-        dadp = New SQLiteDataAdapter("SELECT * FROM 取引先 ORDER BY 取引先名 ASC", cn)
-        'データセットを満たす
-        dadp.Fill(取引先set, "t_取引先")
-        'BindingSourceのデータソースを設定する
-        BindingSource1.DataSource = 取引先set.Tables("t_取引先")
-        'DataGridView1のデータソースにBindingSource1を設定する
-        Me.DataGridView1.DataSource = BindingSource1
-        '閉じる
-        cn.Close()
+        Try
+            'DataAdapterを使ってデータを取得
+            dadp = New SQLiteDataAdapter("SELECT * FROM 取引先 ORDER BY 取引先名 ASC", cn)
+            'データセットを満たす
+            dadp.Fill(取引先set, "t_取引先")
+            'BindingSourceのデータソースを設定する
+            BindingSource1.DataSource = 取引先set.Tables("t_取引先")
+            'DataGridView1のデータソースにBindingSource1を設定する
+            Me.DataGridView1.DataSource = BindingSource1
+        Finally
+            '閉じる（失敗しても閉じる）
+            cn.Close()
+        End Try
 
         'データグリッドのソースをテキストボックスにバインド
         '取引先ID

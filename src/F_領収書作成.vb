@@ -104,6 +104,8 @@ Partial Public Class F_領収書作成
             PrintControl1.PrintPage(e.Graphics)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ipagenum = 0 '次の印刷は 1 ページ目から（このページで終える）
+            e.HasMorePages = False
         End Try
     End Sub
 End Class

@@ -80,9 +80,9 @@ Public Class M_品目
         dv = CType(BindingSource1.DataSource, DataTable).DefaultView
 
         dv.RowFilter = ""
-        ' Quotes are doubled so an apostrophe in the input cannot break the filter expression.
+        ' 検索語 doubles quotes and brackets [ ] * %, so no typed character can break the filter expression.
         ' Both search boxes set the same RowFilter, so only the box edited last filters the list.
-        dv.RowFilter = String.Format("品目 Like'%{0}%'", TextBox1.Text.Replace("'", "''"))
+        dv.RowFilter = String.Format("品目 Like'%{0}%'", 検索語(TextBox1.Text))
     End Sub
 
     Private Sub CSV出力ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSV出力ToolStripMenuItem.Click
@@ -122,7 +122,7 @@ Public Class M_品目
 
                         For c As Integer = 0 To DataGridView1.Columns.Count - 1 '列
 
-                            intList.Add(DataGridView1(c, r).Value.ToString)
+                            intList.Add(CSV項目(DataGridView1(c, r).Value))
 
                         Next
 
@@ -234,7 +234,7 @@ Public Class M_品目
         dv = CType(BindingSource1.DataSource, DataTable).DefaultView
 
         dv.RowFilter = ""
-        dv.RowFilter = String.Format("管理ID Like'%{0}%'", TextBox2.Text.Replace("'", "''"))
+        dv.RowFilter = String.Format("管理ID Like'%{0}%'", 検索語(TextBox2.Text))
     End Sub
 
     Private Sub f1_closed(sender As Object, e As FormClosedEventArgs)

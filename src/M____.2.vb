@@ -58,9 +58,9 @@ Public Class M_受注元
         '検索
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
         dv.RowFilter = ""
-        ' Single quotes are doubled so they cannot end the filter's string literal, e.g. O'Neil
-        ' becomes 'O''Neil'.
-        dv.RowFilter = String.Format("受注元 Like'%{0}%'", TextBox1.Text.Replace("'", "''"))
+        ' 検索語 doubles single quotes so they cannot end the filter's string literal, e.g. O'Neil
+        ' becomes 'O''Neil', and brackets [ ] * % so they are matched as text.
+        dv.RowFilter = String.Format("受注元 Like'%{0}%'", 検索語(TextBox1.Text))
 
     End Sub
 
@@ -100,7 +100,7 @@ Public Class M_受注元
                     For i As Integer = 0 To selectedCount - 1
                         Dim colValues As New List(Of String)
                         For col As Integer = 0 To DataGridView1.Columns.Count - 1
-                            colValues.Add(DataGridView1(col, i).Value.ToString)
+                            colValues.Add(CSV項目(DataGridView1(col, i).Value))
                         Next
                         Dim stringArray As String() = colValues.ToArray
                         Dim stringArrayText As String = String.Join(",", stringArray)

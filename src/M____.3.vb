@@ -83,8 +83,8 @@ Public Class M_仕入先
         'デフォルト・ビューのフィルタをセット
         dv.RowFilter = ""
         ' Quotes are doubled so the filter expression stays valid, e.g. O'Hara becomes
-        ' Like'%O''Hara%'; % and * typed by the user still act as wildcards.
-        dv.RowFilter = $"仕入先名 Like'%{TextBox1.Text.Replace("'", "''")}%'"
+        ' Like'%O''Hara%'; % and * typed by the user are bracketed and matched as text.
+        dv.RowFilter = $"仕入先名 Like'%{検索語(TextBox1.Text)}%'"
 
     End Sub
 
@@ -139,7 +139,7 @@ Public Class M_仕入先
                             ' header only lines up while the table keeps these six columns in this
                             ' order.
                             For c = 0 To DataGridView1.Columns.Count - 1
-                                l.Add(DataGridView1.Item(c, y).Value.ToString)
+                                l.Add(CSV項目(DataGridView1.Item(c, y).Value))
                             Next
 
                             Dim csv_data() As String = l.ToArray()

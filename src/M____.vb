@@ -107,7 +107,7 @@ Public Class M_取引先
 
                         For c As Integer = 0 To DataGridView1.Columns.Count - 1
                             ' A DBNull cell is written as an empty field.
-                            csvLine.Add(DataGridView1(c, r).Value.ToString())
+                            csvLine.Add(CSV項目(DataGridView1(c, r).Value))
                         Next
 
                         oneRow = csvLine.ToArray()

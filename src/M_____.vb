@@ -128,7 +128,7 @@ Public Class M_管理番号
                         'i行、j列の値をlistへ追加
                         For j As Integer = 0 To (DataGridView1.Columns.Count - 1)
 
-                            list.Add(DataGridView1(j, i).Value.ToString)
+                            list.Add(CSV項目(DataGridView1(j, i).Value))
 
                         Next
 

@@ -58,8 +58,8 @@ Public Class M_品目_新規登録
     End Sub
 
     Private Sub TextBox3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.LostFocus
-        If TextBox3.TextLength = 0 Then
-            ' An empty price becomes "0" once the box loses focus.
+        If TextBox3.TextLength = 0 OrElse TextBox3.Text = "-" Then
+            ' An empty price, or a lone "-", becomes "0" once the box loses focus.
             TextBox3.Text = "0"
         End If
     End Sub

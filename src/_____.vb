@@ -7,8 +7,8 @@ Partial Public Class F_請求書作成
     Friend WithEvents DateTimePicker1 As DateTimePicker
 
     Private Sub DateTimePicker2_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker2.ValueChanged
-        ' Yields 30 only when the value is missing; a missing key gives Nothing, so 0 days.
-        Dim param As Integer = CInt(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30))
+        ' Yields 30 when the value is missing, and when the key is missing (Nothing).
+        Dim param As Integer = CInt(If(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm", "pdline", 30), 30))
         Me.DateTimePicker1.Value = Me.DateTimePicker2.Value.AddDays(param)
     End Sub
 End Class

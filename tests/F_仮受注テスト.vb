@@ -8,6 +8,15 @@ Public Class F_仮受注テスト
         Dim f = 開いている(Of F_仮受注登録)()
         Using m As New メッセージ応答()
             取引先と受注元(f)
+            '仲介金の内税・外税は税率 8% で足し引きし、円で持つ（明細登録で整数として読む）
+            ダブルクリック(f.TextBox3)
+            選んで決定(開いている(Of F_受注登録_品目選択)(), 0)
+            f.TextBox10.Text = "55"
+            f.CheckBox2.Checked = False
+            Assert.Equal("59", f.TextBox10.Text)
+            f.CheckBox2.Checked = True
+            Assert.Equal("55", f.TextBox10.Text)
+            f.TextBox10.Text = "108"
             明細登録(f, 3)
             明細登録(f, 2)
             Assert.Equal("5/5", 在庫と残数())

@@ -19,10 +19,21 @@ Public Class F_受注テスト
             f.CheckBox2.Checked = False
             f.CheckBox2.Checked = True
             Assert.Equal("108", f.TextBox10.Text)
+            '税を足し引きして円未満が出ても、仲介金は円で持つ（明細登録で整数として読む）
+            f.TextBox10.Text = "55"
+            f.CheckBox2.Checked = False
+            Assert.Equal("59", f.TextBox10.Text)
+            f.CheckBox2.Checked = True
+            Assert.Equal("55", f.TextBox10.Text)
+            f.TextBox10.Text = "108"
             f.Button4.PerformClick()
             Assert.Equal("受注明細登録|在庫管理している品目は仕入額を一覧から選択してください。", m.表示.Last())
             ダブルクリック(f.TextBox1)
             選んで決定(開いている(Of F_受注登録_仕入額選択)(), 0)
+            f.TextBox8.Text = "."   '数でない外注費は断る
+            f.Button4.PerformClick()
+            Assert.Equal("受注明細登録|外注費を正しく入力してください。", m.表示.Last())
+            f.TextBox8.Text = ""
             f.NumericUpDown1.Value = 3
             f.Button4.PerformClick()
             Assert.Equal("7/7", 在庫と残数())
@@ -33,6 +44,20 @@ Public Class F_受注テスト
             f.削除ToolStripMenuItem.PerformClick()
             Assert.Equal("受注明細削除|受注明細を削除しました。", m.表示.Last())
             Assert.Equal("7/7", 在庫と残数())
+
+            '在庫 0 の品目の明細を単価 "-"（0 として登録）で足して消すと、在庫数は 0 に戻る
+            SQL値("UPDATE 品目 SET 在庫数 = '0'")
+            ダブルクリック(f.TextBox3)
+            選んで決定(開いている(Of F_受注登録_品目選択)(), 0)
+            ダブルクリック(f.TextBox1)
+            選んで決定(開いている(Of F_受注登録_仕入額選択)(), 0)
+            f.TextBox7.Text = "-"
+            f.Button4.PerformClick()
+            Assert.Equal("-1/6", 在庫と残数())
+            Assert.Equal("1000,0", 列の値(f.DataGridView1, "単価"))
+            行を選ぶ(f.DataGridView1, 1)
+            f.削除ToolStripMenuItem.PerformClick()
+            Assert.Equal("0/7", 在庫と残数())
 
             f.Button5.PerformClick()
         End Using
@@ -60,7 +85,7 @@ Public Class F_受注テスト
             f.請求フォームへ追加ToolStripMenuItem.PerformClick()
         End Using
         Dim 年 As String = Today.ToString("yy")
-        Assert.Equal("A100/佐藤/3240/" & 年 & "A1002/A店/未収;2/山田/540/" & 年 & "21/B店/未収;3/鈴木/330/" & 年 & "33/C店/未収", SQL値("SELECT group_concat(受注ID || '/' || 宛名 || '/' || 請求金額 || '/' || 請求書番号 || '/' || ステータス || '/' || 状況, ';') FROM 請求"))
+        Assert.Equal("A100/佐藤/3240/" & 年 & "A100-2/A店/未収;2/山田/540/" & 年 & "2-1/B店/未収;3/鈴木/330/" & 年 & "3-3/C店/未収", SQL値("SELECT group_concat(受注ID || '/' || 宛名 || '/' || 請求金額 || '/' || 請求書番号 || '/' || ステータス || '/' || 状況, ';') FROM 請求"))
         Assert.Equal("未納,未納,未納", SQL値("SELECT group_concat(納品日) FROM 受注"))
         Assert.Equal("0/0", f.DataGridView1.RowCount & "/" & f.DataGridView2.RowCount)
         f.Close()
@@ -114,7 +139,7 @@ Public Class F_受注テスト
                                                     End Sub)
                 受注.受注書作成ToolStripMenuItem.PerformClick()
             End Using
-            Assert.Equal("2/山田/" & Today.ToString("yy") & "26/様", 開いた)
+            Assert.Equal("2/山田/" & Today.ToString("yy") & "2-6/様", 開いた)
             受注.Close()
 
             Dim 見積 = 開く(Of F_仮受注)()
@@ -124,7 +149,7 @@ Public Class F_受注テスト
                                                     End Sub)
                 見積.見積書作成ToolStripMenuItem.PerformClick()
             End Using
-            Assert.Equal("3/鈴木/" & Today.ToString("yy") & "37", 開いた)
+            Assert.Equal("3/鈴木/" & Today.ToString("yy") & "3-7", 開いた)
             見積.Close()
         End Using
     End Sub

@@ -12,6 +12,15 @@ Public Class F_商品仕入テスト
     Public Sub 発注登録で発注数が増える()
         Dim f = 商品仕入を開く("5", 1)
         Assert.Equal(1, f.DataGridView1.RowCount)
+        '検索語の ' や [ も文字として探す
+        Using m As New メッセージ応答()
+            f.TextBox1.Text = "茶'碗["
+            f.Button1.PerformClick()
+            Assert.Equal("受注検索|検索結果がありません。", m.表示.Single())
+        End Using
+        f.TextBox1.Text = "茶"
+        f.Button1.PerformClick()
+        Assert.Equal(1, f.DataGridView1.RowCount)
         f.発注登録ToolStripMenuItem.PerformClick()
         Dim h = 開いている(Of F_商品仕入_発注登録)()
         Assert.Equal("茶碗（発注数：1）", h.Label7.Text)

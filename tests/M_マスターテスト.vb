@@ -29,7 +29,7 @@ Public Class M_マスターテスト
             n.Button1.PerformClick()   '取引先名が空なので断る
             Assert.Equal("取引先登録|[ * ]印の項目は入力必須項目です。", m.表示.Last())
             Assert.Equal(1L, SQL値("SELECT COUNT(*) FROM 取引先"))
-            n.TextBox1.Text = "佐藤工業" : n.TextBox3.Text = "03-1234-5678" : n.TextBox7.Text = "月末締め"
+            n.TextBox1.Text = "佐藤工業" : n.TextBox3.Text = "03-1234-5678" : n.TextBox7.Text = "月末締め,翌月払い"
             n.Button1.PerformClick()
             Assert.Equal("取引先登録|登録が完了しました。", m.表示.Last())
         End Using
@@ -49,7 +49,7 @@ Public Class M_マスターテスト
 
         f.TextBox1.Text = "佐藤"
         Assert.Equal(1, f.DataGridView1.RowCount)
-        Assert.Equal({"id,取引先,電話番号,郵便番号,住所,取引先メモ", "2,佐藤興業,03-1234-5678,,,月末締め"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_取引先】.csv"))
+        Assert.Equal({"id,取引先,電話番号,郵便番号,住所,取引先メモ", "2,佐藤興業,03-1234-5678,,,""月末締め,翌月払い"""}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_取引先】.csv"))
         f.Close()
     End Sub
 
@@ -72,7 +72,7 @@ Public Class M_マスターテスト
         f.編集ToolStripMenuItem.PerformClick()
         Dim e = 子(Of M_受注元_編集)()
         Assert.Equal({"オークション", "10", "0", "100"}, {e.TextBox1.Text, e.TextBox3.Text, e.TextBox2.Text, e.TextBox4.Text})
-        e.TextBox2.Text = "20" : e.TextBox5.Text = "50"
+        e.TextBox2.Text = "20" : e.TextBox5.Text = "50" : e.TextBox7.Text = "月1回,振込"
         Using m As New メッセージ応答()
             e.Button1.PerformClick()
         End Using
@@ -82,7 +82,7 @@ Public Class M_マスターテスト
         f.TextBox1.Text = "オーク"
         Assert.Equal(1, f.DataGridView1.RowCount)
         Dim 行 = CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_受注元】.csv")
-        Assert.Equal({"id,受注元,仲介金率,仲介手数料,備考,委託金率,委託手数料", "2,オークション,10%,100,,20%,50"}, 行)
+        Assert.Equal({"id,受注元,仲介金率,仲介手数料,備考,委託金率,委託手数料", "2,オークション,10%,100,""月1回,振込"",20%,50"}, 行)
         f.Close()
     End Sub
 
@@ -104,15 +104,17 @@ Public Class M_マスターテスト
         f.編集ToolStripMenuItem.PerformClick()
         Dim e = 子(Of M_仕入先_編集)()
         Assert.Equal("商店", e.TextBox1.Text)
-        e.TextBox5.Text = "東京都"
+        e.TextBox5.Text = "東京都,千代田区"
         Using m As New メッセージ応答()
             e.Button1.PerformClick()
         End Using
-        Assert.Equal("問屋||商店|東京都", SQL値("SELECT group_concat(仕入先名||'|'||ifnull(住所,''),'|') FROM 仕入先"))
+        Assert.Equal("問屋||商店|東京都,千代田区", SQL値("SELECT group_concat(仕入先名||'|'||ifnull(住所,''),'|') FROM 仕入先"))
 
+        f.TextBox1.Text = "[商"   '[ も文字として探す
+        Assert.Equal(0, f.DataGridView1.RowCount)
         f.TextBox1.Text = "商"
         Assert.Equal(1, f.DataGridView1.RowCount)
-        Assert.Equal({"id,仕入先名,電話番号,郵便番号,住所,仕入先メモ", "2,商店,,100-0001,東京都,"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_仕入先】.csv"))
+        Assert.Equal({"id,仕入先名,電話番号,郵便番号,住所,仕入先メモ", "2,商店,,100-0001,""東京都,千代田区"","}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_仕入先】.csv"))
         f.Close()
     End Sub
 
@@ -124,7 +126,7 @@ Public Class M_マスターテスト
 
         f.新規登録ToolStripMenuItem.PerformClick()
         Dim n = 子(Of M_管理番号_新規登録)()
-        n.TextBox1.Text = "B01" : n.TextBox5.Text = "家具"
+        n.TextBox1.Text = "B01" : n.TextBox5.Text = "家具,雑貨"
         Using m As New メッセージ応答()
             n.Button1.PerformClick()
         End Using
@@ -142,7 +144,7 @@ Public Class M_マスターテスト
 
         f.TextBox1.Text = "家"
         Assert.Equal(1, f.DataGridView1.RowCount)
-        Assert.Equal({"id,管理ID,分類名", "2,B02,家具"}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_管理番号】.csv"))
+        Assert.Equal({"id,管理ID,分類名", "2,B02,""家具,雑貨"""}, CSV出力(f, f.CSV出力ToolStripMenuItem, "【M_管理番号】.csv"))
         f.Close()
     End Sub
 End Class

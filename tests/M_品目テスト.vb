@@ -54,6 +54,10 @@ Public Class M_品目テスト
         Dim f = 開く(Of M_品目)()
         f.TextBox1.Text = "湯"
         Assert.Equal(1, f.DataGridView1.RowCount)
+        f.TextBox1.Text = "湯["   '[ や途中の * も文字として探す
+        Assert.Equal(0, f.DataGridView1.RowCount)
+        f.TextBox2.Text = "A*1"
+        Assert.Equal(0, f.DataGridView1.RowCount)
         f.TextBox2.Text = "A0"
         Assert.Equal(2, f.DataGridView1.RowCount)
 
