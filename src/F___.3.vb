@@ -464,7 +464,6 @@ Public Class F_受注
         受注.ComboBox1.Text = "様"
         '開く
         受注.ShowDialog()
-        受注.Dispose() '閉じたら BindingSource1 への結び付きごと捨てる
     End Sub
 
     '外注発注書作成
@@ -490,7 +489,6 @@ Public Class F_受注
         発注.ComboBox1.Text = "様"
         '開く
         発注.ShowDialog()
-        発注.Dispose()
     End Sub
 
     '右クリックコンテキストメニュー内容

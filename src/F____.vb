@@ -413,7 +413,6 @@ Public Class F_仮受注
         F_見積書作成.ComboBox1.Text = "様"
 
         F_見積書作成.ShowDialog()
-        F_見積書作成.Dispose() '閉じたら BindingSource1 への結び付きごと捨てる
 
     End Sub
 

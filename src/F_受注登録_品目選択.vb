@@ -94,16 +94,6 @@ Public Class F_受注登録_品目選択
     Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.TextChanged
         '品目名で絞り込む（特殊文字はエスケープ）
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In Me.TextBox2.Text
-            If ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then
-                sb.Append("[").Append(ch).Append("]")
-            ElseIf ch = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(ch)
-            End If
-        Next
-        dv.RowFilter = String.Format("品目 LIKE '%{0}%'", sb.ToString())
+        dv.RowFilter = String.Format("品目 LIKE '%{0}%'", 検索語(Me.TextBox2.Text))
     End Sub
 End Class

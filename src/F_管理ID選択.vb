@@ -69,17 +69,7 @@ Public Class F_管理ID選択
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
         dv.RowFilter = ""
         '検索語の特殊文字をエスケープ
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In Me.TextBox2.Text
-            If ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then
-                sb.Append("[").Append(ch).Append("]")
-            ElseIf ch = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(ch)
-            End If
-        Next
-        dv.RowFilter = String.Format("分類名 LIKE'%{0}%'", sb.ToString())
+        dv.RowFilter = String.Format("分類名 LIKE'%{0}%'", 検索語(Me.TextBox2.Text))
     End Sub
 
 End Class
