@@ -180,20 +180,10 @@ Public Class F_受注登録_取引先選択
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
         dv.RowFilter = ""
         '検索語の特殊文字をエスケープ
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In Me.TextBox2.Text
-            ' Brackets make *, % and the brackets themselves literal in a RowFilter LIKE, and a
-            ' doubled quote stays inside the literal, so "A*B'C" becomes "A[*]B''C". An empty box
-            ' gives '%%', which keeps every named row.
-            If ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then
-                sb.Append("[").Append(ch).Append("]")
-            ElseIf ch = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(ch)
-            End If
-        Next
-        dv.RowFilter = String.Format("取引先名 LIKE'%{0}%'", sb.ToString())
+        ' Brackets make *, % and the brackets themselves literal in a RowFilter LIKE, and a
+        ' doubled quote stays inside the literal, so "A*B'C" becomes "A[*]B''C". An empty box
+        ' gives '%%', which keeps every named row.
+        dv.RowFilter = String.Format("取引先名 LIKE'%{0}%'", 検索語(Me.TextBox2.Text))
     End Sub
 
     Private Sub 新規作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 新規作成ToolStripMenuItem.Click

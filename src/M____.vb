@@ -55,21 +55,9 @@ Public Class M_取引先
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         Dim dv As DataView = CType(BindingSource1.DataSource, DataTable).DefaultView
         dv.RowFilter = ""
-        Dim filterText As New StringBuilder()
-        For Each ch As Char In TextBox1.Text
-            Select Case ch
-                ' RowFilter LIKE treats * and % as wildcards and brackets as special, so each is
-                ' wrapped in brackets to match it literally. The quote is doubled because the
-                ' pattern sits inside quotes. For example, a'b% becomes a''b[%].
-                Case "*"c, "%"c, "["c, "]"c
-                    filterText.Append("[").Append(ch).Append("]")
-                Case "'"c
-                    filterText.Append("''")
-                Case Else
-                    filterText.Append(ch)
-            End Select
-        Next
-        dv.RowFilter = String.Format("取引先名 Like'%{0}%'", filterText.ToString())
+        ' 検索語 wraps * % [ ] in brackets so LIKE matches them literally, and doubles the quote
+        ' because the pattern sits inside quotes. For example, a'b% becomes a''b[%].
+        dv.RowFilter = String.Format("取引先名 Like'%{0}%'", 検索語(TextBox1.Text))
     End Sub
 
     Private Sub CSV出力ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSV出力ToolStripMenuItem.Click

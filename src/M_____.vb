@@ -60,23 +60,10 @@ Public Class M_管理番号
 
         view.RowFilter = ""
 
-        '特殊文字をエスケープ
-        Dim keyword As New System.Text.StringBuilder
-        ' Quotes are doubled because the filter value sits inside a quoted literal. The characters
-        ' [ ] * % are wrapped in brackets so Like matches them literally, e.g. "50%" becomes
-        ' "50[%]".
-        For Each ch As Char In TextBox1.Text
-            If ch = "'"c Then
-                keyword.Append("''")
-            ElseIf ch = "["c OrElse ch = "]"c OrElse ch = "*"c OrElse ch = "%"c Then
-                keyword.Append("[").Append(ch).Append("]")
-            Else
-                keyword.Append(ch)
-            End If
-        Next
+        '特殊文字をエスケープ（検索語：' は重ね、[ ] * % は [ ] で囲む。例 "50%" → "50[%]"）
 
         ' Empty input gives Like '%%', which shows every row again.
-        view.RowFilter = String.Format("分類名 Like'%{0}%'", keyword.ToString())
+        view.RowFilter = String.Format("分類名 Like'%{0}%'", 検索語(TextBox1.Text))
     End Sub
 
     Private Sub CSV出力ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CSV出力ToolStripMenuItem.Click
