@@ -85,7 +85,7 @@ Public Class F_仮受注登録
         End Get
     End Property
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_仮受注登録_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so these keys work whichever control has focus.
         Select Case e.KeyCode
 
@@ -461,7 +461,7 @@ Public Class F_仮受注登録
         TextBox11.Text = ""
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub F_仮受注登録_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Select Case e.CloseReason
             ' A close with reason UserClosing keeps the records. Any other reason deletes the
             ' header and all its details without restoring stock or remainders.

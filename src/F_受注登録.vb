@@ -86,7 +86,7 @@ Public Class F_受注登録
     End Property
 
     '定型処理
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub F_受注登録_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so function keys reach the form whichever control has focus. After
         ' adding a line, focus returns to the item box.
         If e.KeyCode = Keys.F10 Then '『F10』キーが押されたら・・・
@@ -431,7 +431,7 @@ Public Class F_受注登録
     End Sub
 
     'フォームが閉じられる時の処理
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub F_受注登録_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         'ユーザー操作以外で閉じられた時
         If e.CloseReason <> CloseReason.UserClosing Then
             ' Me.Close() called from this form reports UserClosing. So confirming or cancelling
