@@ -77,10 +77,9 @@ Public Class F_仮受注登録
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         <System.Security.Permissions.SecurityPermission(System.Security.Permissions.SecurityAction.Demand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> Get
             Dim cp As CreateParams = MyBase.CreateParams
-            ' 512 is the CS_DBLCLKS class style, which lets the window class receive double-click
-            ' messages.
-            Const CS_DBLCLKS As Int32 = 512
-            cp.ClassStyle = cp.ClassStyle Or CS_DBLCLKS
+            ' 512 is the CS_NOCLOSE class style, which disables the window's close box.
+            Const CS_NOCLOSE As Int32 = 512
+            cp.ClassStyle = cp.ClassStyle Or CS_NOCLOSE
             Return cp
         End Get
     End Property
