@@ -470,7 +470,7 @@ Public Class F_受注登録
             If Label1.Text = "取引先ID" Then Label1.Text = "0"
             If MessageBox.Show("受注情報を登録します。", "受注登録", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
                 '変数宣言
-                Dim 税込合計金額 As Integer
+                Dim 合計金額 As Integer
                 Dim 消費税額 As Integer
                 Dim 仕入額 As Double
                 Dim 外注費 As Double
@@ -481,11 +481,10 @@ Public Class F_受注登録
                 Dim klm As Integer
                 For Each row As DataGridViewRow In DataGridView1.Rows
                     ' Totals read cells by column name, so they depend on the 受注明細 column names.
-                    ' Despite its name, 税込合計金額 sums 小計金額.
                     klm = CInt(row.Cells("小計金額").Value)
-                    税込合計金額 += klm
+                    合計金額 += klm
                 Next
-                Label15.Text = 税込合計金額.ToString
+                Label15.Text = 合計金額.ToString
                 '消費税金額---------------------------------------------------------------------------------------
                 'データグリッドビューに登録されている行数分をカウントして消費税額の合計を出力して消費税額に出力
                 Dim kkm As Integer
@@ -532,8 +531,8 @@ Public Class F_受注登録
                     cmd.ExecuteNonQuery()
                     cn.Close()
                     '日付の書式統一
-                    Dim Today As Date
-                    Today = DateTime.Parse(DateTimePicker1.Text).ToString("yyyy/MM/dd")
+                    Dim 受注日 As Date
+                    受注日 = DateTime.Parse(DateTimePicker1.Text).ToString("yyyy/MM/dd")
                     cn.Open()
                     sql = "INSERT INTO 受注('取引先','受注ID','受注日','取引先ID','受注元ID','合計金額','合計消費税','合計仕入額','合計外注費','合計仲介金','ステータス','見積flg') " _
                       & "VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11)"
@@ -542,7 +541,7 @@ Public Class F_受注登録
                     cmd.Parameters.AddWithValue("@p1", Label13.Text)
                     ' The parameter is CStr of a Date, so the stored text follows the current
                     ' culture's short date format.
-                    cmd.Parameters.AddWithValue("@p2", CStr(Today))
+                    cmd.Parameters.AddWithValue("@p2", CStr(受注日))
                     cmd.Parameters.AddWithValue("@p3", Label1.Text)
                     cmd.Parameters.AddWithValue("@p4", Label9.Text)
                     cmd.Parameters.AddWithValue("@p5", Label15.Text)
@@ -602,22 +601,22 @@ Public Class F_受注登録
                     Label39.Text = CDbl(TextBox7.Text) + dTAX
                     '単価(税込)*仲介率から仲介金額を計算
                     Dim 仲介金額Int As Integer = CInt(Label24.Text)
-                    Dim iniZeirituKakeru As Double = Double.Parse((Label19.Text.Trim("%"c) / 100))
+                    Dim 仲介金率 As Double = Double.Parse((Label19.Text.Trim("%"c) / 100))
                     ' 仲介金 is the rate from Label19 (e.g. "5%") times the tax-included price, plus
                     ' the fixed amount in Label24. With 1000 at 10% tax: 0.05 × 1000 × 1.10 + 0 =
                     ' 55. Assigning the Double to an Integer rounds to nearest, with .5 going to
                     ' the even number.
-                    Dim 消費税額 As Integer = iniZeirituKakeru * sEntry * keisan2 + 仲介金額Int
-                    TextBox10.Text = 消費税額
+                    Dim 仲介金額 As Integer = 仲介金率 * sEntry * keisan2 + 仲介金額Int
+                    TextBox10.Text = 仲介金額
                     'TextBox11(委託額)に委託金額算出
                     '単価(仲介金を除く)*委託率から委託金を計算
                     Dim 委託金額Int As Integer = CInt(Label34.Text)
-                    Dim iniIinakuKakeru As Double = Double.Parse((Label33.Text.Trim("%"c) / 100))
+                    Dim 委託金率 As Double = Double.Parse((Label33.Text.Trim("%"c) / 100))
                     ' 委託金 applies the Label33 rate to the price minus the 仲介 rate share, then adds
                     ' tax and the fixed amount in Label34. The 仲介 fixed amount is not deducted.
                     ' With 1000, 5% 仲介, 10% 委託 and 10% tax: 0.10 × (1000 − 50) × 1.10 = 104.5,
                     ' stored as 104.
-                    Dim 委託金額 As Integer = iniIinakuKakeru * (sEntry - iniZeirituKakeru * sEntry) * keisan2 + 委託金額Int
+                    Dim 委託金額 As Integer = 委託金率 * (sEntry - 仲介金率 * sEntry) * keisan2 + 委託金額Int
                     TextBox11.Text = 委託金額
                 Else
                     ' Clearing TextBox9 makes its TextChanged put "0" back.
