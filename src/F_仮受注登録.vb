@@ -123,8 +123,8 @@ Public Class F_仮受注登録
         DataGridView2.DataSource = BindingSource4
 
         Try
-            Dim ID As Integer
-            For ID = 0 To DataGridView1.RowCount - 1
+            Dim i As Integer
+            For i = 0 To DataGridView1.RowCount - 1
                 cn.Open()
                 If Not (Label30.Text = "m残数" Or Label30.Text = "" Or Label30.Text = "0") Then
 
@@ -145,13 +145,13 @@ Public Class F_仮受注登録
                 cn.Open()
                 If Not (TextBox4.TextLength = 0 Or TextBox4.Text = "0") Then
 
-                    Dim zniv As Integer = Integer.Parse(TextBox4.Text)
-                    Dim tnyu As Integer = Integer.Parse(TextBox6.Text)
+                    Dim zaiko As Integer = Integer.Parse(TextBox4.Text)
+                    Dim tyu As Integer = Integer.Parse(TextBox6.Text)
 
                     Dim str As String
                     str = "UPDATE 品目 set '在庫数' = @zaiko where ID = @ID"
                     cmd = New SQLiteCommand(str, cn)
-                    cmd.Parameters.AddWithValue("@zaiko", CStr(zniv))
+                    cmd.Parameters.AddWithValue("@zaiko", CStr(zaiko))
                     cmd.Parameters.AddWithValue("@ID", Label31.Text)
                     cmd.ExecuteNonQuery()
                 End If
@@ -508,22 +508,22 @@ Public Class F_仮受注登録
         If MessageBox.Show("見積情報を登録します。", "見積登録", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
 
 
-            Dim sum1 As Integer
+            Dim tyukai As Integer
             Dim zei As Integer
-            Dim rate As Double
-            Dim chu As Double
+            Dim siire As Double
+            Dim gaityu As Double
 
             Dim str As String
             Dim str2 As String
 
-            Dim i As Integer = 0
+            Dim gokei As Integer = 0
             ' Totals are summed from the grid, so they cover exactly the rows shown. The price,
             ' tax and brokerage sums are Integer; the purchase and outsourcing sums are Double.
             For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim cellvalue As Integer = CInt(row.Cells("小計金額").Value)
-                i += cellvalue
+                gokei += cellvalue
             Next
-            Label15.Text = i.ToString
+            Label15.Text = gokei.ToString
 
 
             For Each row As DataGridViewRow In DataGridView1.Rows
@@ -534,21 +534,21 @@ Public Class F_仮受注登録
 
             For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim cellvalue As Double = CDbl(row.Cells("仕入額").Value)
-                rate += cellvalue
+                siire += cellvalue
             Next
-            Label12.Text = rate.ToString
+            Label12.Text = siire.ToString
 
             For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim cellvalue As Double = CDbl(row.Cells("外注費").Value)
-                chu += cellvalue
+                gaityu += cellvalue
             Next
-            Label22.Text = chu.ToString
+            Label22.Text = gaityu.ToString
 
             For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim cellvalue As Integer = CInt(row.Cells("仲介金").Value)
-                sum1 += cellvalue
+                tyukai += cellvalue
             Next
-            Label21.Text = sum1.ToString
+            Label21.Text = tyukai.ToString
 
             Try
                 cn.Open()
@@ -735,12 +735,12 @@ Public Class F_仮受注登録
                     BindingSource4.DataSource = 品目set.Tables("t_品目")
                     DataGridView2.DataSource = BindingSource4
 
-                    Dim zniv As Integer = Integer.Parse(TextBox4.Text)
-                    Dim tnyu As Integer = Integer.Parse(TextBox6.Text)
+                    Dim zaiko As Integer = Integer.Parse(TextBox4.Text)
+                    Dim tyu As Integer = Integer.Parse(TextBox6.Text)
 
                     str = "UPDATE 品目 set '在庫数' = @zaiko where ID = @ID"
                     cmd = New SQLiteCommand(str, cn)
-                    cmd.Parameters.AddWithValue("@zaiko", CStr(zniv))
+                    cmd.Parameters.AddWithValue("@zaiko", CStr(zaiko))
                     cmd.Parameters.AddWithValue("@ID", Label31.Text)
                     cmd.ExecuteNonQuery()
                 End If
