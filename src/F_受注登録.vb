@@ -180,7 +180,6 @@ Public Class F_受注登録
         ' Many hidden labels and text boxes hold values bound to data. Their design text, such as
         ' "品目ID", "仕入ID", "残数" or "m残数", marks "nothing chosen" and is checked by the other
         ' handlers.
-        Dim sql As String
         'データグリッドビューを非表示
         DataGridView2.Hide()
         DataGridView3.Hide()
@@ -221,9 +220,8 @@ Public Class F_受注登録
         DataGridView1.RowTemplate.Height = 30
         '受注明細TABLEを取得
         cn.Open()
-        sql = Label13.Text
         dadp = New SQLiteDataAdapter("SELECT * FROM 受注明細 WHERE 見積flg = '1' and 受注ID = @JuchuID", cn)
-        dadp.SelectCommand.Parameters.AddWithValue("@JuchuID", sql)
+        dadp.SelectCommand.Parameters.AddWithValue("@JuchuID", Label13.Text)
         dadp.Fill(受注明細set, "t_受注明細")
         BindingSource2.DataSource = 受注明細set.Tables("t_受注明細")
         DataGridView1.DataSource = BindingSource2
