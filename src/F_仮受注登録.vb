@@ -306,7 +306,7 @@ Public Class F_仮受注登録
             End If
         End If
         ' The stock warning is skipped while TextBox3 still has its light yellow editable colour.
-        If Not TextBox4.Text = "" AndAlso Not TextBox4.TextLength = 0 AndAlso Not TextBox3.BackColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte)) Then
+        If Not TextBox4.Text = "" AndAlso Not TextBox4.TextLength = 0 AndAlso Not TextBox3.BackColor = Color.FromArgb(255, 255, 192) Then
             If TextBox4.Text - Convert.ToDouble(NumericUpDown1.Value) < 0 Then
                 MessageBox.Show("全体の在庫数を超過しています。" & vbCrLf &
                 "販売前の在庫数に注意してください。", "見積明細登録", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -452,9 +452,9 @@ Public Class F_仮受注登録
         TextBox3.ReadOnly = False
         ' The light yellow colour marks TextBox3 and TextBox1 as editable again for the next
         ' detail.
-        TextBox3.BackColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte))
+        TextBox3.BackColor = Color.FromArgb(255, 255, 192)
         TextBox1.ReadOnly = False
-        TextBox1.BackColor = Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte))
+        TextBox1.BackColor = Color.FromArgb(255, 255, 192)
         Label27.Text = ""
         Label6.Text = ""
         TextBox11.Text = ""
