@@ -10,7 +10,7 @@ Public Class F_CSVインポート
     Dim 受注元set As New DataSet("t_受注元")
     Dim cmd As SQLiteCommand
 
-    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_CSVインポート_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is set on the form, so F12 reaches it even when a child control has focus.
         If e.KeyCode = Keys.F12 Then
             Me.Close()
@@ -18,7 +18,7 @@ Public Class F_CSVインポート
     End Sub
 
     '初期化
-    Private Sub imp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_CSVインポート_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label1.Text = ""
         Label2.Hide()
         Label3.Hide()

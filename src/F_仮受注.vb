@@ -35,7 +35,7 @@ Public Class F_仮受注
 
     'フォームのキー設定：確定
     'F12 フォームを閉じる
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_仮受注_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' This works from any control because KeyPreview is True.
         If e.KeyCode = Keys.F12 Then Me.Close()
     End Sub

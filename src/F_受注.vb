@@ -26,7 +26,7 @@ Public Class F_受注
     End Sub
 
     'F12:閉じる
-    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_受注_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F12 Then
             Close()
         End If
