@@ -43,7 +43,7 @@ Public Class F_仮受注
     '画面初期化：確定
     Private Sub F_仮受注_Load(sender As Object, e As EventArgs) Handles Me.Load
         'v007作成日を宣言
-        Dim TimeNow As String = Date.Parse(Today).ToString("yyyyMMdd")
+        Dim TimeNow As String = Today.ToString("yyyyMMdd")
         ' Today is formatted as yyyyMMdd, e.g. 20160101, which matches the 8-digit format that
         ' confirming requires.
         ToolStripTextBox1.Text = TimeNow
@@ -400,7 +400,7 @@ Public Class F_仮受注
         Dim yyyy As Integer
         ' This is the two-digit year as a number. In 2016 it is 16, so quote ID 123 with company
         ' ID 45 gives the number "16123-45".
-        yyyy = Date.Parse(Today).ToString("yy")
+        yyyy = Today.ToString("yy")
         '受注IDラベルを連動
         F_見積書作成.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
         '見積NOフィールドを連動

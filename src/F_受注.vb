@@ -281,7 +281,7 @@ Public Class F_受注
             Exit Sub
         End If
         '今日の日付を取得（請求日）
-        Dim kyou As DateTime = DateTime.Parse(Today)
+        Dim kyou As DateTime = Today
         Dim seirnkyu As Date
         Dim limit As Date
         seirnkyu = kyou.ToString("yyyy/MM/dd")
@@ -293,8 +293,7 @@ Public Class F_受注
         day = DateAndTime.Today
         ' The due date is today plus pdline days, so with 30 a bill made today falls due 30 days
         ' later.
-        kyou = DateTime.Parse(day.AddDays(dayline))
-        limit = kyou.ToString("yyyy/MM/dd")
+        limit = day.AddDays(dayline).ToString("yyyy/MM/dd")
 
         '[警告]請求フォームへ移動。よろしいですか？（OK）（キャンセル）
         If MessageBox.Show("請求フォームへ移動します。", "請求フォームへ移動", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
@@ -320,7 +319,7 @@ Public Class F_受注
             '年を取得
             Dim day1 As Date
             Dim tuki As Integer
-            day1 = DateTime.Parse(DateAndTime.Today)
+            day1 = DateAndTime.Today
             ' The two-digit year becomes an Integer, so a year ending in 07 gives 7 and the
             ' leading zero is lost.
             tuki = day1.ToString("yy")
