@@ -282,9 +282,9 @@ Public Class F_受注
         End If
         '今日の日付を取得（請求日）
         Dim kyou As DateTime = Today
-        Dim seirnkyu As Date
+        Dim 請求日 As Date
         Dim limit As Date
-        seirnkyu = kyou.ToString("yyyy/MM/dd")
+        請求日 = kyou.ToString("yyyy/MM/dd")
         Dim dayline As Integer
         Dim day As Date
         ' GetValue yields 30 when the dsm key exists without a pdline value; with no key at
@@ -318,11 +318,11 @@ Public Class F_受注
             uriage = a + z
             '年を取得
             Dim day1 As Date
-            Dim tuki As Integer
+            Dim 年 As Integer
             day1 = DateAndTime.Today
             ' The two-digit year becomes an Integer, so a year ending in 07 gives 7 and the
             ' leading zero is lost.
-            tuki = day1.ToString("yy")
+            年 = day1.ToString("yy")
             'data.dbにInsertする SQLite3
             Try
                 ' The 請求 row and the order's mark are written in one transaction, so if either
@@ -335,10 +335,10 @@ Public Class F_受注
                 cmd.Parameters.AddWithValue("@tid", Label10.Text)
                 ' The invoice number is year and 受注ID, then "-" and 取引先ID; year 25, 受注ID 12 and
                 ' 取引先ID 340 give "2512-340" (without the "-", 1 and 23 would match 12 and 3).
-                cmd.Parameters.AddWithValue("@no", tuki & Label3.Text & "-" & Label10.Text)
+                cmd.Parameters.AddWithValue("@no", 年 & Label3.Text & "-" & Label10.Text)
                 ' CStr turns the Date back into text using the current culture's short date
                 ' pattern, so the stored form follows that pattern, not the yyyy/MM/dd used above.
-                cmd.Parameters.AddWithValue("@sday", CStr(seirnkyu))
+                cmd.Parameters.AddWithValue("@sday", CStr(請求日))
                 cmd.Parameters.AddWithValue("@limit", CStr(limit))
                 cmd.Parameters.AddWithValue("@name", Label9.Text)
                 cmd.Parameters.AddWithValue("@amount", CStr(uriage))
@@ -449,12 +449,12 @@ Public Class F_受注
         Dim 受注 As New F_受注書作成
 
         '見積書コード生成
-        Dim tuki As Integer
+        Dim 年 As Integer
         Dim day1 As Date = DateAndTime.Today
-        tuki = day1.ToString("yy")
+        年 = day1.ToString("yy")
         '見積書コード入力
         受注.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
-        受注.TextBox2.Text = tuki & Label3.Text & "-" & Label10.Text
+        受注.TextBox2.Text = 年 & Label3.Text & "-" & Label10.Text
         '受注日入力
         受注.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
         '取引先入力
@@ -474,12 +474,12 @@ Public Class F_受注
         '外注発注書作成フォームを開く
         Dim 発注 As New F_外注発注書作成
         '見積書コード生成
-        Dim tuki As Integer
+        Dim 年 As Integer
         Dim day1 As Date = DateAndTime.Today
-        tuki = day1.ToString("yy")
+        年 = day1.ToString("yy")
         '見積書コード入力
         発注.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
-        発注.TextBox2.Text = tuki & Label3.Text & "-" & Label10.Text
+        発注.TextBox2.Text = 年 & Label3.Text & "-" & Label10.Text
         '受注日入力
         発注.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
         '取引先入力
