@@ -43,10 +43,10 @@ Public Class F_仮受注
     '画面初期化：確定
     Private Sub F_仮受注_Load(sender As Object, e As EventArgs) Handles Me.Load
         'v007作成日を宣言
-        Dim TimeNow As String = Today.ToString("yyyyMMdd")
+        Dim 作成日 As String = Today.ToString("yyyyMMdd")
         ' Today is formatted as yyyyMMdd, e.g. 20160101, which matches the 8-digit format that
         ' confirming requires.
-        ToolStripTextBox1.Text = TimeNow
+        ToolStripTextBox1.Text = 作成日
 
         '不要なラベルを非表示化
         Label2.Hide()
@@ -356,11 +356,11 @@ Public Class F_仮受注
             Exit Sub
         End Try
 
-        Dim F_受注登録 As New F_仮受注登録
-        AddHandler F_受注登録.FormClosed, AddressOf f_closed
+        Dim F_仮受注登録 As New F_仮受注登録
+        AddHandler F_仮受注登録.FormClosed, AddressOf f_closed
         ' The form stays disabled until f_closed runs when the subform closes.
         Me.Enabled = False '先に処理を行っている間，前面に出ているformで動作をロックする
-        F_受注登録.Show(Me)
+        F_仮受注登録.Show(Me)
     End Sub
 
     '「仮受注削除」メニュー：改修中
@@ -397,14 +397,14 @@ Public Class F_仮受注
 
         Dim F_見積書作成 As New F_見積書作成
 
-        Dim yyyy As Integer
+        Dim 年 As Integer
         ' This is the two-digit year as a number. In 2016 it is 16, so quote ID 123 with company
         ' ID 45 gives the number "16123-45".
-        yyyy = Today.ToString("yy")
+        年 = Today.ToString("yy")
         '受注IDラベルを連動
         F_見積書作成.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "受注ID"))
         '見積NOフィールドを連動
-        F_見積書作成.TextBox2.Text = yyyy & Label3.Text & "-" & Label10.Text
+        F_見積書作成.TextBox2.Text = 年 & Label3.Text & "-" & Label10.Text
         '見積日付フィールドを連動
         F_見積書作成.DateTimePicker2.DataBindings.Add(New Binding("Text", BindingSource1, "受注日"))
 
