@@ -67,7 +67,6 @@ Public Class F_CSVインポート
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim filename As String
         Dim fpath As String
-        Dim ofd As String
 
         filename = Path.GetFileName(OpenFileDialog1.FileName)
 
@@ -87,8 +86,7 @@ Public Class F_CSVインポート
 
         Dim dataArray As New ArrayList()
         'オークションCSVファイルのオープン指定
-        ofd = OpenFileDialog1.FileName
-        fpath = ofd
+        fpath = OpenFileDialog1.FileName
         'ファイルのオープン
         Dim MyTextFieldParser As New FileIO.TextFieldParser(fpath, System.Text.Encoding.GetEncoding(932))
         'フィールドは区切り文字で

@@ -426,9 +426,6 @@ Public Class F_仮受注
         'v 003 使用するラベル項目のバインド処理を廃止
         Dim f_発注処理 As New F_仮受注編集
 
-        Dim yyyy As Integer
-        yyyy = Date.Parse(Today).ToString("yy")
-
         '取引先IDラベルを連動
         f_発注処理.Label1.DataBindings.Add(New Binding("Text", BindingSource1, "取引先ID"))
         '仮受注IDラベルを連動

@@ -82,7 +82,6 @@ Public Class F_受注キャンセル
             ' also deletes the 受注 row.
             MessageBox.Show("全ての明細をキャンセルする場合は、全キャンセルを実行してください。", "キャンセル", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            Dim gyousuu = DataGridView1.RowCount
             If MessageBox.Show("この明細をキャンセルします。", "キャンセル", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
 
                 cn.Open()
