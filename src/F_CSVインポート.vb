@@ -149,58 +149,58 @@ Public Class F_CSVインポート
                 ' For example, 1080 gives tax 80 and notax 1000.
                 Dim notax As Integer = Integer.Parse(CDbl(currentRow(29)) - tax)
                 'テーブルに追加するデータを定義・計算
-                Dim totalTes As Date            '受注日
-                Dim totalCTes As Integer        '合計仲介金
-                Dim totalTCsn As Integer        '合計委託金
-                Dim totalSDh As Date            '請求書の支払い期限
-                Dim totalVal As String          'executeNonQueryを使用してINSERTするコマンドを格納する変数
-                Dim tesR As Integer             '仲介手数料
-                Dim tesRp As Double             '仲介金率
-                Dim ConR As Integer             '委託手数料
-                Dim ConRp As Double             '委託金率
+                Dim 受注日 As Date              '受注日
+                Dim 合計仲介金 As Integer       '合計仲介金
+                Dim 合計委託金 As Integer       '合計委託金
+                Dim 支払い期限 As Date          '請求書の支払い期限
+                Dim sql As String               'executeNonQueryを使用してINSERTするコマンドを格納する変数
+                Dim 仲介手数料 As Integer       '仲介手数料
+                Dim 仲介金率 As Double          '仲介金率
+                Dim 委託手数料 As Integer       '委託手数料
+                Dim 委託金率 As Double          '委託金率
                 Dim pdline As Integer           '支払い期限までの日数
 
                 '数値データ取得処理
-                tesR = CInt(Label6.Text)
+                仲介手数料 = CInt(Label6.Text)
                 ' Rates come from the hidden labels bound to the selected client row, shown like
                 ' "10%". Trim removes the sign and /100 makes 0.1. Changing the combo changes
                 ' these rates.
-                tesRp = Double.Parse(CDbl(Label5.Text.Trim("%")) / 100)
-                ConR = CInt(Label3.Text)
-                ConRp = Double.Parse(CDbl(Label2.Text.Trim("%")) / 100)
+                仲介金率 = Double.Parse(CDbl(Label5.Text.Trim("%")) / 100)
+                委託手数料 = CInt(Label3.Text)
+                委託金率 = Double.Parse(CDbl(Label2.Text.Trim("%")) / 100)
 
                 ' Brokerage is the rate on the pre-tax amount, with 8% added, plus the fixed fee.
                 ' With 10%, notax 1000 and a fee of 100, this gives 0.1 × 1000 × 1.08 + 100 = 208.
-                totalCTes = CInt(tesRp * notax * 1.08 + tesR)
+                合計仲介金 = CInt(仲介金率 * notax * 1.08 + 仲介手数料)
                 ' Consignment is charged only on what is left after the brokerage share. With
                 ' brokerage 10%, consignment 20%, notax 1000 and a fee of 50, this gives 0.2 × 900
                 ' × 1.08 + 50 = 244.4, stored as 244.
-                totalTCsn = CInt(ConRp * (notax - tesRp * notax) * 1.08 + ConR)
+                合計委託金 = CInt(委託金率 * (notax - 仲介金率 * notax) * 1.08 + 委託手数料)
 
                 '受注日の設定
 
                 Dim cultClm As CultureInfo = New CultureInfo("ja-JP")
                 ' Parsed as a ja-JP date and cut to the day, so the order and invoice dates carry
                 ' no time of day.
-                totalTes = CDate(DateTime.Parse(currentRow(4), cultClm, System.Globalization.DateTimeStyles.AssumeLocal).ToString("yyyy/MM/dd"))
+                受注日 = CDate(DateTime.Parse(currentRow(4), cultClm, System.Globalization.DateTimeStyles.AssumeLocal).ToString("yyyy/MM/dd"))
 
                 '受注テーブルの追加クエリ
-                totalVal = "INSERT INTO 受注('受注ID','受注元ID','取引先','受注日','納品日','合計金額','合計消費税','合計仲介金','ステータス','見積flg') VALUES(@id,@clientId,@partner,@orderDate,'0',@total,@tax,@commission,@status,'1')"
-                cmd = New SQLiteCommand(totalVal, cn)
+                sql = "INSERT INTO 受注('受注ID','受注元ID','取引先','受注日','納品日','合計金額','合計消費税','合計仲介金','ステータス','見積flg') VALUES(@id,@clientId,@partner,@orderDate,'0',@total,@tax,@commission,@status,'1')"
+                cmd = New SQLiteCommand(sql, cn)
                 ' The auction ID is used as both 受注ID and 請求書番号.
                 cmd.Parameters.AddWithValue("@id", currentRow(0))
                 cmd.Parameters.AddWithValue("@clientId", Label4.Text)
                 cmd.Parameters.AddWithValue("@partner", currentRow(10))
-                cmd.Parameters.AddWithValue("@orderDate", CStr(totalTes))
+                cmd.Parameters.AddWithValue("@orderDate", CStr(受注日))
                 cmd.Parameters.AddWithValue("@total", CStr(notax))
                 cmd.Parameters.AddWithValue("@tax", CStr(tax))
-                cmd.Parameters.AddWithValue("@commission", CStr(totalCTes))
+                cmd.Parameters.AddWithValue("@commission", CStr(合計仲介金))
                 cmd.Parameters.AddWithValue("@status", ComboBox1.Text)
                 cmd.ExecuteNonQuery()
 
                 '受注明細テーブルの追加クエリ
-                totalVal = "INSERT INTO 受注明細('受注ID','品目','数量','単価','小計金額','消費税額','仲介金','委託金','見積flg') VALUES(@id,@item,@qty,@unitPrice,@subtotal,@tax,@commission,@consignment,'1')"
-                cmd = New SQLiteCommand(totalVal, cn)
+                sql = "INSERT INTO 受注明細('受注ID','品目','数量','単価','小計金額','消費税額','仲介金','委託金','見積flg') VALUES(@id,@item,@qty,@unitPrice,@subtotal,@tax,@commission,@consignment,'1')"
+                cmd = New SQLiteCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@id", currentRow(0))
                 cmd.Parameters.AddWithValue("@item", currentRow(2))
                 cmd.Parameters.AddWithValue("@qty", currentRow(5))
@@ -209,26 +209,26 @@ Public Class F_CSVインポート
                 cmd.Parameters.AddWithValue("@unitPrice", CStr(notax / CDbl(currentRow(5))))
                 cmd.Parameters.AddWithValue("@subtotal", CStr(notax))
                 cmd.Parameters.AddWithValue("@tax", CStr(tax))
-                cmd.Parameters.AddWithValue("@commission", CStr(totalCTes))
-                cmd.Parameters.AddWithValue("@consignment", CStr(totalTCsn))
+                cmd.Parameters.AddWithValue("@commission", CStr(合計仲介金))
+                cmd.Parameters.AddWithValue("@consignment", CStr(合計委託金))
                 cmd.ExecuteNonQuery()
 
                 'SettlementDueDate = 支払い期限
-                totalSDh = totalTes
+                支払い期限 = 受注日
                 ' The number of days until payment is due comes from the registry, with 30 when
                 ' the value is missing. When the key itself is absent, GetValue returns Nothing,
                 ' which also gives 30.
                 pdline = CInt(If(Registry.GetValue("HKEY_CURRENT_USER\Software\dsm",
 "pdline", 30), 30))
-                totalSDh = totalTes.AddDays(pdline)
+                支払い期限 = 受注日.AddDays(pdline)
 
                 '請求テーブルの追加クエリ
-                totalVal = "INSERT INTO 請求('受注ID','請求書番号','請求日','支払い期限','宛名','請求金額','ステータス','状況') VALUES(@id,@invoiceNo,@invoiceDate,@dueDate,@addressee,@amount,@status,'未収')"
-                cmd = New SQLiteCommand(totalVal, cn)
+                sql = "INSERT INTO 請求('受注ID','請求書番号','請求日','支払い期限','宛名','請求金額','ステータス','状況') VALUES(@id,@invoiceNo,@invoiceDate,@dueDate,@addressee,@amount,@status,'未収')"
+                cmd = New SQLiteCommand(sql, cn)
                 cmd.Parameters.AddWithValue("@id", currentRow(0))
                 cmd.Parameters.AddWithValue("@invoiceNo", currentRow(0))
-                cmd.Parameters.AddWithValue("@invoiceDate", CStr(totalTes))
-                cmd.Parameters.AddWithValue("@dueDate", CStr(totalSDh))
+                cmd.Parameters.AddWithValue("@invoiceDate", CStr(受注日))
+                cmd.Parameters.AddWithValue("@dueDate", CStr(支払い期限))
                 cmd.Parameters.AddWithValue("@addressee", currentRow(10))
                 ' The invoice amount is the tax-inclusive CSV price, not notax.
                 cmd.Parameters.AddWithValue("@amount", currentRow(29))
