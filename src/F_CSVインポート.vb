@@ -214,7 +214,6 @@ Public Class F_CSVインポート
                 cmd.ExecuteNonQuery()
 
                 'SettlementDueDate = 支払い期限
-                支払い期限 = 受注日
                 ' The number of days until payment is due comes from the registry, with 30 when
                 ' the value is missing. When the key itself is absent, GetValue returns Nothing,
                 ' which also gives 30.
