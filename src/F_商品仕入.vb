@@ -30,7 +30,7 @@ Public Class F_商品仕入
     ''' <summary>
     ''' KeyPreview is on, so F12 closes the form from any focused control.
     ''' </summary>
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_商品仕入_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F12 Then
             Me.Close()
         End If
@@ -47,7 +47,7 @@ Public Class F_商品仕入
     Dim 発注set As New DataSet("t_発注")
     Dim cmd As SQLiteCommand
 
-    Private Sub F_受注_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_商品仕入_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label3.Hide()
         Label8.Hide()
         Label9.Hide()

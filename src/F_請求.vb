@@ -38,7 +38,7 @@ Public Class F_請求
     End Sub
 
     'キー操作
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_請求_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'F12キーが押されたとき
         If e.KeyCode = Keys.F12 Then
             'フォームを閉じる

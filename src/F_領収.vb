@@ -28,7 +28,7 @@ Public Class F_領収
     ''' <summary>
     ''' F12が押されたら閉じる
     ''' </summary>
-    Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub F_領収_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' This works from any child control because KeyPreview is True on the form.
         If e.KeyCode = Keys.F12 Then
             Me.Close()
@@ -39,7 +39,7 @@ Public Class F_領収
     ''' <summary>
     ''' フォームロード
     ''' </summary>
-    Private Sub F_請求_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_領収_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' These hidden labels hold values of the current row through data binding and are read by
         ' the menu handlers.
         Label2.Hide()
