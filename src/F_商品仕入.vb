@@ -73,8 +73,8 @@ Public Class F_商品仕入
         DataGridView3.RowTemplate.Height = 30
         ' Today is prefilled as yyyyMMdd, for example 20160101, which fits the box's 8-character
         ' limit.
-        Dim Today = DateTime.Parse(Microsoft.VisualBasic.DateAndTime.Today).ToString("yyyyMMdd")
-        ToolStripTextBox1.Text = Today
+        Dim 本日 = Today.ToString("yyyyMMdd")
+        ToolStripTextBox1.Text = 本日
 
         '　データベース選択
         cn.Open()

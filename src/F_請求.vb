@@ -59,7 +59,7 @@ Public Class F_請求
         Label7.Visible = False
 
         ' Today's date in the 8-digit form the two menu handlers require, for example 20160101.
-        Dim 本日 = DateTime.Parse(Today).ToString("yyyyMMdd")
+        Dim 本日 = Today.ToString("yyyyMMdd")
         ToolStripTextBox1.Text = 本日
         ToolStripTextBox2.Text = 本日
 

@@ -53,7 +53,7 @@ Public Class F_領収
         Label7.Visible = False
 
         ' 初期値設定として本日を代入
-        Dim 日付 As String = DateTime.Parse(Today).ToString("yyyyMMdd")
+        Dim 日付 As String = Today.ToString("yyyyMMdd")
         ToolStripTextBox1.Text = 日付
 
         DataGridView1.RowTemplate.Height = 30 ' 行の高さを予め設定
