@@ -85,12 +85,12 @@ Public Class D_仕入
                 Using sw As StreamWriter = New StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\" & "【D_仕入】.csv", False, Encoding.GetEncoding("shift_jis"))
 
                     '行の数を調べる
-                    Dim columnCount As Integer = Me.DataGridView1.Rows.Count
+                    Dim rowCount As Integer = Me.DataGridView1.Rows.Count
 
                     'ヘッダーを出力
                     Dim headerStr As New StringBuilder
                     If Me.DataGridView1.AllowUserToAddRows Then
-                        columnCount -= 1
+                        rowCount -= 1
                     End If
 
                     ' The header is fixed, so it must follow the column order that SELECT *
@@ -98,7 +98,7 @@ Public Class D_仕入
                     sw.WriteLine("id,品目ID,仕入日,仕入値,数量,残数,仕入先,破棄")
 
                     '本体を出力
-                    For r As Integer = 0 To columnCount - 1
+                    For r As Integer = 0 To rowCount - 1
 
                         '行{r}の各列を文字リストにする
                         Dim columnStrList As New List(Of String)

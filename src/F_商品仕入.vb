@@ -290,17 +290,17 @@ Public Class F_商品仕入
                 Dim sqlstr As String
                 Dim sqlstr2 As String
                 Dim row As DataGridViewRow
-                Dim hanbai As Integer
+                Dim 残発注数 As Integer
                 発注数 = Integer.Parse(Label12.Text) '発注数
                 数量 = Integer.Parse(Label13.Text) '発注数
                 ' The item's order count drops by this order's quantity. For example, 発注数 12 and
                 ' an order of 5 leaves 7.
-                hanbai = 発注数 - 数量
+                残発注数 = 発注数 - 数量
                 Try
                     cn.Open()
                     sqlstr = "UPDATE 品目 set '発注数' = @hachu where ID = @id"
                     cmd = New SQLiteCommand(sqlstr, cn)
-                    cmd.Parameters.AddWithValue("@hachu", CStr(hanbai))
+                    cmd.Parameters.AddWithValue("@hachu", CStr(残発注数))
                     ' Label9 is the order's 品目ID, which is the key of the item row to update.
                     cmd.Parameters.AddWithValue("@id", CLng(Label9.Text))
                     cmd.ExecuteNonQuery()
@@ -374,16 +374,16 @@ Public Class F_商品仕入
             End If
             Dim 確認 = MessageBox.Show("[ " & Label14.Text & " ] で仕入処理を実行します。", "仕入処理", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
             If 確認 <> DialogResult.Cancel Then
-                Dim 入庫 As Integer
+                Dim 在庫数 As Integer
                 Dim 数量 As Integer
                 Dim 発注数 As Integer
                 Dim sqlstr As String
                 Dim sqlstr2 As String
                 Dim sqlstr3 As String
                 Dim row As DataGridViewRow
-                入庫 = Integer.Parse(Label11.Text)
+                在庫数 = Integer.Parse(Label11.Text)
                 数量 = Integer.Parse(Label13.Text) ' 発注数
-                数量 = 入庫 + 数量
+                数量 = 在庫数 + 数量
                 発注数 = Integer.Parse(Label12.Text) ' 発注数
                 発注数 = 発注数 - Integer.Parse(Label13.Text)
 

@@ -168,10 +168,10 @@ Public Class F_領収
     ''' 検索テキストボックスをダブルクリックすると取引先選択フォームが開く
     ''' </summary>
     Private Sub TextBox2_DoubleClick(sender As Object, e As EventArgs) Handles TextBox2.DoubleClick
-        Dim dbl As New F_受注登録_取引先選択
+        Dim dlg As New F_受注登録_取引先選択
 
-        dbl.Label3.Text = "領収"
-        dbl.ShowDialog(Me)
+        dlg.Label3.Text = "領収"
+        dlg.ShowDialog(Me)
     End Sub
 
 
