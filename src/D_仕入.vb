@@ -87,8 +87,6 @@ Public Class D_仕入
                     '行の数を調べる
                     Dim rowCount As Integer = Me.DataGridView1.Rows.Count
 
-                    'ヘッダーを出力
-                    Dim headerStr As New StringBuilder
                     If Me.DataGridView1.AllowUserToAddRows Then
                         rowCount -= 1
                     End If

@@ -78,8 +78,6 @@ Public Class D_請求
                 Using w As New StreamWriter(System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) & "\【D_請求・領収】.csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
                     ' 行数を取得
                     Dim rows As Integer = DataGridView1.Rows.Count
-                    ' ヘッダの文字列
-                    Dim headerString As StringBuilder = New StringBuilder()
                     ' データグリッドの「追加行」は出力去れないようにする（ただし、追加行が使われている場合）
                     If DataGridView1.AllowUserToAddRows Then
                         rows -= 1

@@ -80,7 +80,7 @@ Public Class F_商品仕入
         cn.Open()
         ' Rows whose 在庫数 is an empty string are left out of the item list.
         dadp = New SQLiteDataAdapter("SELECT * FROM 品目 WHERE 在庫数 NOT IN ('') ORDER BY 品目 ASC", cn)
-        Dim 取得件数 As Integer = dadp.Fill(品目set, "t_品目")
+        dadp.Fill(品目set, "t_品目")
         BindingSource1.DataSource = 品目set.Tables("t_品目") ' これで品目の情報がBindingSource1に保存された
         DataGridView1.DataSource = BindingSource1 ' 全件表示
         cn.Close()
@@ -155,7 +155,7 @@ Public Class F_商品仕入
         dadp = New SQLiteDataAdapter("SELECT * FROM 仕入 WHERE 品目ID = @itemId ORDER BY 仕入日 DESC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
         ' DataSetに増えた行数を返す
-        Dim 取得件数 As Integer = dadp.Fill(仕入set, "t_仕入")
+        dadp.Fill(仕入set, "t_仕入")
         BindingSource2.DataSource = 仕入set.Tables("t_仕入")  ' これで仕入の情報がBindingSource2に保存された
         DataGridView2.DataSource = BindingSource2 ' 全件表示
         ' Each label is cleared before binding again, because Windows Forms refuses a second
@@ -184,7 +184,7 @@ Public Class F_商品仕入
         dadp = New SQLiteDataAdapter("SELECT * FROM 発注 WHERE 品目ID = @itemId ORDER BY 発注日 ASC", cn)
         dadp.SelectCommand.Parameters.AddWithValue("@itemId", Label3.Text)
         ' DataSetに増えた行数を返す
-        Dim 取得件数2 As Integer = dadp.Fill(発注set, "t_発注")
+        dadp.Fill(発注set, "t_発注")
         BindingSource3.DataSource = 発注set.Tables("t_発注")  ' これで発注の情報がBindingSource3に保存された
         DataGridView3.DataSource = BindingSource3 ' 全件表示
         Label8.DataBindings.Clear()
@@ -577,9 +577,6 @@ Public Class F_商品仕入
     ''' </summary>
     Private Sub ContextMenuStrip3_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip3.Opening
         If DataGridView2.Rows.Count > 0 Then
-            For Each row As DataGridViewRow In DataGridView2.SelectedRows
-                Dim rowIndex As Integer = row.Index
-            Next
             仕入追加ToolStripMenuItem.Enabled = True
             破棄ToolStripMenuItem.Enabled = True
         Else
