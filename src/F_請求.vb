@@ -159,7 +159,7 @@ Public Class F_請求
                 If ComboBox1.Text = "" Then
                     If Label7.Visible = True Then
                         If DataGridView1.Rows.Count = 0 Then
-                            Dim result As DialogResult = MessageBox.Show("検索結果がありません。" _
+                            MessageBox.Show("検索結果がありません。" _
                                                              , "請求検索" _
                                                           , MessageBoxButtons.OK _
                                                           , MessageBoxIcon.Exclamation)
@@ -226,7 +226,7 @@ Public Class F_請求
         If ComboBox1.Text = "" Then
             If Label7.Visible = True Then
                 If DataGridView1.Rows.Count = 0 Then
-                    Dim result As DialogResult = MessageBox.Show("検索結果がありません。" _
+                    MessageBox.Show("検索結果がありません。" _
                                                               , "請求検索" _
                                                           , MessageBoxButtons.OK _
                                                           , MessageBoxIcon.Exclamation)
@@ -293,7 +293,7 @@ Public Class F_請求
 
     Private Sub 請求書の作成ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 請求書の作成ToolStripMenuItem.Click
         If Label3.Text = "受注ID" OrElse DataGridView1.RowCount = 0 Then
-            Dim result As DialogResult = MessageBox.Show("請求情報が選択されていません。" _
+            MessageBox.Show("請求情報が選択されていません。" _
                , "請求書作成" _
                , MessageBoxButtons.OK _
                , MessageBoxIcon.Exclamation)
@@ -398,7 +398,7 @@ Public Class F_請求
         If ComboBox1.Text = "" Then
             If Label7.Visible = True Then
                 If DataGridView1.Rows.Count = 0 Then
-                    Dim result As DialogResult = MessageBox.Show("検索結果がありません。" _
+                    MessageBox.Show("検索結果がありません。" _
                                                              , "受注検索" _
                                                           , MessageBoxButtons.OK _
                                                           , MessageBoxIcon.Exclamation)
@@ -428,7 +428,7 @@ Public Class F_請求
 
     Private Sub 上記の日付で納品ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 上記の日付で納品ToolStripMenuItem.Click
         If Label3.Text = "受注ID" OrElse DataGridView1.RowCount = 0 Then
-            Dim result As DialogResult = MessageBox.Show("請求情報が選択されていません。" _
+            MessageBox.Show("請求情報が選択されていません。" _
                 , "納品フォームへ追加" _
                 , MessageBoxButtons.OK _
                 , MessageBoxIcon.Exclamation)
@@ -441,7 +441,7 @@ Public Class F_請求
             ' yyyy/MM/dd branch here.
             Label9.Text = SetDateStyle(ToolStripTextBox1.Text)
         Else
-            Dim result As DialogResult = MessageBox.Show("YYYYMMDD の形式で入力してください。" & vbCrLf &
+            MessageBox.Show("YYYYMMDD の形式で入力してください。" & vbCrLf &
                                                          "例：20160101" _
                                               , "納品フォームへ追加" _
                                            , MessageBoxButtons.OK _
@@ -476,7 +476,7 @@ Public Class F_請求
                 tr.Commit()
                 cn.Close()
 
-                Dim result5 As DialogResult = MessageBox.Show("納品フォームへ追加しました。", "納品フォームへ追加", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("納品フォームへ追加しました。", "納品フォームへ追加", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 If DataGridView1.Rows.Count > 0 Then
                     For i As Integer = 0 To DataGridView1.Rows.Count - 1
@@ -553,14 +553,14 @@ Public Class F_請求
                 ' Every exception lands here and is shown with its own message. cn is closed so
                 ' later Open calls start from a closed connection.
                 cn.Close()
-                Dim result3 As DialogResult = MessageBox.Show("納品フォームへ追加できませんでした。" & vbCrLf & ex.Message, "エラーコード：F_請求-納品T-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("納品フォームへ追加できませんでした。" & vbCrLf & ex.Message, "エラーコード：F_請求-納品T-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
 
     Private Sub 上記の日付で領収ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 上記の日付で領収ToolStripMenuItem.Click
         If Label3.Text = "受注ID" OrElse DataGridView1.RowCount = 0 Then
-            Dim result As DialogResult = MessageBox.Show("請求情報が選択されていません。" _
+            MessageBox.Show("請求情報が選択されていません。" _
                , "領収フォームへ移動" _
                , MessageBoxButtons.OK _
                , MessageBoxIcon.Exclamation)
@@ -571,7 +571,7 @@ Public Class F_請求
         If ToolStripTextBox2.TextLength = 8 Then
             Label2.Text = SetDateStyle(ToolStripTextBox2.Text)
         Else
-            Dim result As DialogResult = MessageBox.Show("YYYYMMDD の形式で入力してください。" & vbCrLf &
+            MessageBox.Show("YYYYMMDD の形式で入力してください。" & vbCrLf &
                                                          "例：20160101",
                                          "領収フォームへ移動",
                                          MessageBoxButtons.OK,
@@ -602,10 +602,10 @@ Public Class F_請求
                 '選んだ行にデータ側を合わせる（Mono では消した後の位置が一行ずれ、空になってもラベルが残る）
                 If DataGridView1.CurrentRow IsNot Nothing Then BindingSource1.Position = DataGridView1.CurrentRow.Index Else Label3.Text = ""
 
-                Dim result3 As DialogResult = MessageBox.Show("領収フォームへ移動しました。", "領収フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("領収フォームへ移動しました。", "領収フォームへ移動", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 cn.Close()
-                Dim result3 As DialogResult = MessageBox.Show("未知のエラーが発生しました。", "Error: F_請求 - 領収済みTSMI-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("未知のエラーが発生しました。", "Error: F_請求 - 領収済みTSMI-C", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
