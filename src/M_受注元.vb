@@ -8,7 +8,7 @@ Public Class M_受注元
     Dim 受注元set As New DataSet("t_受注元")
     Dim cmd As SQLiteCommand
 
-    Private Sub M_取引先_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub M_受注元_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label2.Hide()
         Label3.Hide()
         Label4.Hide()

@@ -11,7 +11,7 @@ Public Class M_品目
     Dim cmd As SQLiteCommand
 
 
-    Private Sub M_取引先_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub M_品目_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Label2.Hide()
         DataGridView1.RowTemplate.Height = 30

@@ -6,7 +6,7 @@ Public Class M_管理番号
     Dim 管理番号set As New DataSet("t_管理番号")
     Dim cmd As SQLiteCommand
 
-    Private Sub M_取引先_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub M_管理番号_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Label2.Hide()
         DataGridView1.RowTemplate.Height = 30
 
