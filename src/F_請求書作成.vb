@@ -109,7 +109,7 @@ Partial Public Class F_請求書作成
         Next
         ' Subtotals exclude tax. For example, subtotals 1000 and 500 with tax 100 and 50 give
         ' 1650.
-        Dim totoltax As Integer = total + tax
+        Dim totalWithTax As Integer = total + tax
 
         Try
             cn.Open()
