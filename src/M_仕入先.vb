@@ -184,8 +184,8 @@ Public Class M_仕入先
                     .Open()
                     Try
 
-                        Dim upd As String = " DELETE FROM 仕入先 WHERE ID = @ID"
-                        cmd = New SQLiteCommand(upd, cn)
+                        Dim sql As String = " DELETE FROM 仕入先 WHERE ID = @ID"
+                        cmd = New SQLiteCommand(sql, cn)
                         cmd.Parameters.AddWithValue("@ID", Me.Label2.Text)
                         cmd.ExecuteNonQuery()
                         .Close()

@@ -41,7 +41,7 @@ Public Class M_受注元
         If DataGridView1.Rows.Count > 0 Then
             ' Index 0 each pass, because every removal shifts the remaining rows up. The count is
             ' fixed when the loop starts.
-            For iruid = 0 To DataGridView1.Rows.Count - 1
+            For i = 0 To DataGridView1.Rows.Count - 1
                 DataGridView1.Rows.RemoveAt(0)
             Next
         End If
@@ -182,12 +182,12 @@ Public Class M_受注元
 
         ' Trim removes the percent signs at both ends of the rate, e.g. "10%" becomes "10" for the
         ' edit box.
-        Dim setuid = Label3.Text
-        Dim kinritsu = setuid.Trim("%"c)
+        Dim 仲介金率 = Label3.Text
+        Dim kinritsu = 仲介金率.Trim("%"c)
         frm.TextBox3.Text = kinritsu
 
-        Dim setuid2 = Label4.Text
-        Dim kinritsu2 = setuid2.Trim("%"c)
+        Dim 委託金率 = Label4.Text
+        Dim kinritsu2 = 委託金率.Trim("%"c)
         frm.TextBox2.Text = kinritsu2
 
         frm.Label6.Hide()

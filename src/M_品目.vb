@@ -118,18 +118,18 @@ Public Class M_品目
 
                     '値
                     For r As Integer = 0 To nRows - 1 '行
-                        Dim intList = New System.Collections.Generic.List(Of String)
+                        Dim strList = New System.Collections.Generic.List(Of String)
 
                         For c As Integer = 0 To DataGridView1.Columns.Count - 1 '列
 
-                            intList.Add(CSV項目(DataGridView1(c, r).Value))
+                            strList.Add(CSV項目(DataGridView1(c, r).Value))
 
                         Next
 
-                        Dim intArray = intList.ToArray
-                        Dim intJoin = String.Join(",", intArray)
+                        Dim strArray = strList.ToArray
+                        Dim strJoin = String.Join(",", strArray)
 
-                        w.WriteLine(intJoin)
+                        w.WriteLine(strJoin)
 
                     Next
 
