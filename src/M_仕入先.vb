@@ -111,7 +111,6 @@ Public Class M_仕入先
                 ' Catch below.
                 Try
                     Dim row_count As Integer
-                    Dim sb As Text.StringBuilder
 
                     'CSV出力
                     Using mywriter As New System.IO.StreamWriter(
@@ -120,7 +119,6 @@ Public Class M_仕入先
                 )
 
                         row_count = DataGridView1.Rows.Count
-                        sb = New StringBuilder
 
                         '■⇒　新規行を除外 > AllowUserToAddRowsを参照
                         If DataGridView1.AllowUserToAddRows = True Then

@@ -73,7 +73,6 @@ Public Class M_取引先
                                 Encoding.GetEncoding("shift_jis"))
 
                     Dim cnt As Integer = DataGridView1.Rows.Count
-                    Dim line As New StringBuilder()
 
                     ' The blank new-entry row is left out when the grid shows one.
                     If DataGridView1.AllowUserToAddRows Then

@@ -87,8 +87,6 @@ Public Class M_受注元
                     ' exported.
                     Dim selectedCount As Integer = DataGridView1.Rows.Count
 
-                    Dim builder As New StringBuilder
-
                     ' Skips the placeholder row when adding rows is allowed. The designer turns it
                     ' off, so the count is exact.
                     If DataGridView1.AllowUserToAddRows Then

@@ -103,8 +103,6 @@ Public Class M_品目
                     ' The grid shows the filtered view, so only the rows now visible are exported.
                     Dim nRows As Integer = DataGridView1.Rows.Count
 
-                    Dim builder As New System.Text.StringBuilder()
-
                     ' AllowUserToAddRows is False in the designer, so every row counted here is a
                     ' data row.
                     If DataGridView1.AllowUserToAddRows Then '行追加許可なら

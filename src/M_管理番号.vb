@@ -89,9 +89,6 @@ Public Class M_管理番号
                     ' 行数の取得
                     Dim rowCount As Integer = DataGridView1.Rows.Count
 
-                    ' 文字列作成時のバッファ
-                    Dim stringBuilder As New System.Text.StringBuilder
-
                     ' 新規入力行を除外
                     If DataGridView1.AllowUserToAddRows = True Then
 
