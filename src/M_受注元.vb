@@ -128,7 +128,7 @@ Public Class M_受注元
         Else
             If (MessageBox.Show("受注元情報を削除します。",
                     "受注元情報削除",
-                    MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = vbOK) Then
+                    MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK) Then
 
                 cn.Open()
                 Try
