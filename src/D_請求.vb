@@ -3,7 +3,6 @@ Imports System.Data
 Imports System.Data.Common
 Imports System.Data.SQLite
 Imports System.IO
-Imports System.Text
 
 Public Class D_請求
 

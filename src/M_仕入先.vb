@@ -1,6 +1,5 @@
 Imports System.Data.SQLite
 Imports System.IO
-Imports System.Text
 Public Class M_仕入先
     Dim cn As New SQLiteConnection("Data Source = data.db")
     Dim dadp As SQLiteDataAdapter

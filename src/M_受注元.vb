@@ -1,6 +1,5 @@
 Imports System.Data.SQLite
 Imports System.IO
-Imports System.Text
 
 Public Class M_受注元
     Dim cn As New SQLiteConnection("Data Source = data.db")
